@@ -106,7 +106,7 @@ Public Class Form1
 	Private Sub 個別パラメータ指定による起動時()
 		G_設定名 = ""
 		Dim i = 0
-		For Each str In My.Application.CommandLineArgs
+		For Each str As String In My.Application.CommandLineArgs
 			If Mid(str, 1, 1) = "/" Then
 				Dim s = Mid(str, 2)
 				Select Case s.ToUpper
@@ -199,7 +199,7 @@ Public Class Form1
 	End Function
 
 	Private Sub 起動時終了時等指令解釈()
-		For Each str In My.Application.CommandLineArgs
+		For Each str As String In My.Application.CommandLineArgs
 			If Mid(str, 1, 1) = "/" Then
 				Dim s = Mid(str, 2)
 				' The end-action switch is matched on the raw character, so only uppercase "/E" is
