@@ -14,6 +14,7 @@ Public Class Form1
 
 	Private 先フォルダの検査すべし As Boolean = False
 	Private 元フォルダの検査すべし As Boolean = False
+	Private 表示済み As Boolean = False
 
 #Region "Form関連"
 	Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -49,6 +50,7 @@ Public Class Form1
 	End Sub
 
 	Private Sub Form1_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+		表示済み = True
 		' When launched with a settings set, /RUN does not start a run from here.
 		If 設定起動.設定起動指令 Then
 			Call 設定リスト表示()
@@ -572,9 +574,9 @@ Public Class Form1
 
 #Region "設定リスト"
 	Private Sub CheckBox設定リスト_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox設定リスト.CheckedChanged
-		' CanFocus is False until the form is shown, so setting Checked during Load does not open
-		' the list here. Form1_Shown opens it instead.
-		If Not CanFocus Then
+		' Nothing opens before Form1_Shown has run (under Mono CanFocus is already True during Load),
+		' so setting Checked during Load does not open the list here. Form1_Shown opens it instead.
+		If Not 表示済み OrElse Not CanFocus Then
 			Return
 		End If
 		設定リスト()
@@ -592,7 +594,7 @@ Public Class Form1
 
 #Region "詳細設定"
 	Private Sub CheckBox_詳細設定_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox_詳細設定.CheckedChanged
-		If Not CanFocus Then
+		If Not 表示済み OrElse Not CanFocus Then
 			Return
 		End If
 		詳細設定()

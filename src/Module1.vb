@@ -390,7 +390,7 @@ Module Module1
     End Function
     ''' <summary>
     ''' "[USB]:\data" finds "]:\" at 5, so the label is "USB". With the drive "E:\" it returns
-    ''' "E:\data". Drive-letter and UNC paths are returned unchanged, and an unknown label gives "".
+    ''' "E:\data". Drive-letter, UNC and backslash-rooted paths are returned unchanged, and an unknown label gives "".
     ''' </summary>
     Public Function ボリューム名形式pathを通常pathに(path As String) As String
         If 通常形式pathである(path) Then Return path
@@ -409,7 +409,7 @@ Module Module1
         If Mid(path, 2, 2) = ":\" Then
             Dim ドライブ文字 As Char = Mid(path, 1, 1).ToUpper
             If ドライブ文字 >= "A" AndAlso ドライブ文字 <= "Z" Then Return True
-        ElseIf Left(path, 2) = "\\" Then
+        ElseIf Left(path, 1) = "\" Then
             Return True
         End If
         Return False
@@ -648,7 +648,7 @@ Module Module1
     ''' and the loop index stays valid.
     ''' </summary>
     Public Function 禁止文字を全角化(ByVal fileName As String) As String
-        Dim invalidChars() As Char = IO.Path.GetInvalidFileNameChars()
+        Dim invalidChars() As Char = IO.Path.GetInvalidFileNameChars().Union("""<>|:*?\/").ToArray()
         If fileName.IndexOfAny(invalidChars) < 0 Then Return fileName
         For i As Int32 = 1 To Len(fileName)
             Dim c As Char = Mid(fileName, i, 1)

@@ -461,8 +461,8 @@ Module Module_Copy
 
     Private Sub 余計物の削除s(先folder As String, 階層 As Integer, pb割り当て As Integer)
         Try
-            Dim folder_list() As String = System.IO.Directory.GetDirectories(先folder + "\")
-            Dim file_list() As String = System.IO.Directory.GetFiles(先folder + "\")
+            Dim folder_list() As String = System.IO.Directory.GetDirectories(先folder)
+            Dim file_list() As String = System.IO.Directory.GetFiles(先folder)
             Dim bg As New プログレスバー処理(pb割り当て, folder_list.Length, file_list.Length)
             For Each path As String In folder_list
                 If 中断指示 Then Exit Sub
@@ -543,7 +543,7 @@ Module Module_Copy
             For Each path As String In folder_list
                 If 中断指示 Then Exit Sub
                 If フォルダ該当検査(path, 階層) Then
-                    空のフォルダを削除するs(path + "\", 階層 + 1, bg.Folder単位)
+                    空のフォルダを削除するs(path, 階層 + 1, bg.Folder単位)
                 End If
                 bg.NextFolder()
             Next
@@ -774,8 +774,8 @@ Module Module_Copy
         ''' never matched, because that size alone no longer points to one file.
         ''' </summary>
         Public Sub FolderRtn1(FolderPath As String, bar刻み枠 As Integer)
-            Dim folderList() As String = System.IO.Directory.GetDirectories(FolderPath + "\")
-            Dim fileList() As String = System.IO.Directory.GetFiles(FolderPath + "\")
+            Dim folderList() As String = System.IO.Directory.GetDirectories(FolderPath)
+            Dim fileList() As String = System.IO.Directory.GetFiles(FolderPath)
             Dim bp As New プログレスバー処理(bar刻み枠, folderList.Length, fileList.Length)
             Dim siteroem As Integer = fileList.Length - 1
             Dim folem As String

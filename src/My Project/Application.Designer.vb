@@ -14,6 +14,9 @@ Namespace My
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.FitCopy.Form1
+            ' Under Mono a main form closed while Application.DoEvents runs does not end the message
+            ' loop; ending the thread's loop here lets the program exit.
+            AddHandler Me.MainForm.FormClosed, Sub(sender, e) Global.System.Windows.Forms.Application.ExitThread()
         End Sub
     End Class
 End Namespace

@@ -17,6 +17,16 @@ Namespace My
             End If
         End Sub
 
+        ''' <summary>
+        ''' Mono's settings provider writes an empty value for a setting still at its default, which
+        ''' then reads back as "" or False; assigning each value before the save writes it out.
+        ''' </summary>
+        Private Sub MySettings_SettingsSaving(sender As Object, e As Global.System.ComponentModel.CancelEventArgs) Handles Me.SettingsSaving
+            For Each value As Global.System.Configuration.SettingsPropertyValue In PropertyValues
+                value.PropertyValue = value.PropertyValue
+            Next
+        End Sub
+
         Public Shared ReadOnly Property [Default]() As MySettings
             Get
                 If Not addedHandler Then
