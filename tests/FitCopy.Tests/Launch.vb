@@ -1,0 +1,83 @@
+Imports System.Reflection
+Imports System.Text
+
+''' <summary>
+''' Starts the built FitCopy.exe the way README does (the fitcopy script: Mono, MONO_IOMAP, the Shift_JIS
+''' locale, Xvfb) on folders under the temp folder, and reads what a run leaves behind.
+''' </summary>
+Friend Module Launch
+    Friend ReadOnly RepoRoot As String = FindRepoRoot()
+    Friend ReadOnly ExeFolder As String = Path.Combine(RepoRoot, "src", "bin", "Debug", "net48")
+
+    Private Function FindRepoRoot() As String
+        Dim folder = AppDomain.CurrentDomain.BaseDirectory
+        While Not File.Exists(Path.Combine(folder, "fitcopy"))
+            folder = Path.GetDirectoryName(folder.TrimEnd("/"c))
+        End While
+        Return folder
+    End Function
+
+    ''' <summary>A fresh folder under the temp folder.</summary>
+    Friend Function NewFolder() As String
+        Dim folder = Path.Combine(Path.GetTempPath(), "fitcopy-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Directory.CreateDirectory(folder)
+        Return folder
+    End Function
+
+    ''' <summary>A file with the given text, its folder created.</summary>
+    Friend Function Put(file As String, text As String) As String
+        Directory.CreateDirectory(Path.GetDirectoryName(file))
+        IO.File.WriteAllText(file, text)
+        Return file
+    End Function
+
+    ''' <summary>The form the program takes a Linux path in here: "/tmp/x" is written "\tmp\x".</summary>
+    Friend Function Win(linuxPath As String) As String
+        Return linuxPath.Replace("/", "\")
+    End Function
+
+    ''' <summary>
+    ''' Runs FitCopy with the arguments. With untilLogOf, the program is stopped once the log of that
+    ''' source and destination is written (a settings-set launch does not end by itself); otherwise it
+    ''' must exit by itself.
+    ''' </summary>
+    Friend Sub Run(args As String(), Optional untilLogOf As String() = Nothing)
+        If untilLogOf IsNot Nothing Then IO.File.Delete(LogPath(untilLogOf(0), untilLogOf(1)))
+        Dim quoted = String.Join(" ", args.Select(Function(a) "'" & a & "'"))
+        Dim info As New ProcessStartInfo("bash", "'" & Path.Combine(RepoRoot, "fitcopy") & "' " & quoted) With {
+            .UseShellExecute = False, .RedirectStandardError = True}
+        Using p = Process.Start(info)
+            AddHandler p.ErrorDataReceived, Sub(sender, e)
+                                            End Sub
+            p.BeginErrorReadLine()
+            Dim limit = DateTime.Now.AddSeconds(60)
+            Do Until p.HasExited OrElse DateTime.Now > limit
+                If untilLogOf IsNot Nothing AndAlso IO.File.Exists(LogPath(untilLogOf(0), untilLogOf(1))) Then
+                    Threading.Thread.Sleep(500)
+                    p.Kill()
+                    ' Under xvfb-run, Mono is a child of the script: stop it too.
+                    Process.Start("pkill", "-f '" & Path.Combine(ExeFolder, "FitCopy.exe") & "'").WaitForExit()
+                    Exit Do
+                End If
+                Threading.Thread.Sleep(100)
+            Loop
+            Assert.True(p.HasExited OrElse untilLogOf IsNot Nothing, "FitCopy did not exit")
+        End Using
+    End Sub
+
+    ''' <summary>Where the program writes the log of a source and destination (Form1.GetLogPath).</summary>
+    Friend Function LogPath(src As String, dst As String) As String
+        Return Path.Combine(ExeFolder, "log", 禁止文字を全角化(src & "➡" & dst) & ".txt")
+    End Function
+
+    ''' <summary>The log of the last run of a source and destination, written in code page 932.</summary>
+    Friend Function LogOf(src As String, dst As String) As String
+        Return IO.File.ReadAllText(LogPath(src, dst), Encoding.GetEncoding(932))
+    End Function
+
+    ''' <summary>Calls a private member of one of the program's modules, such as Module_Copy.GetSize.</summary>
+    Friend Function CallPrivate(moduleName As String, name As String, ParamArray args() As Object) As Object
+        Dim t = GetType(C_設定2).Assembly.GetType("FitCopy." & moduleName)
+        Return t.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, args)
+    End Function
+End Module
