@@ -132,9 +132,10 @@ Public Class Form連続処理
 
     Private Function シュートカットパラメータ作成() As String
 
-        ' Quoted settings path, a space, then the quoted "|"-joined names.
+        ' Quoted settings path, a space, then the "|"-joined names, always in quotes so that the
+        ' command line does not read "|" as a pipe.
         Dim s1 = QstrQ(設定2.設定filePath) & " " _
-               & QstrQ(連続実行設定名のパラメータ())
+               & """" & 連続実行設定名のパラメータ() & """"
 
 
         Return s1

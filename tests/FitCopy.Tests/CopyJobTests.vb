@@ -88,8 +88,8 @@ Public Class CopyJobTests
         File.WriteAllText(setFile, line("files", dst, "False") & line("folders", onlyFolders, "True"),
                           Text.Encoding.GetEncoding(932))
 
-        Run({Win(setFile), "files", "/RUN"}, untilLogOf:={Win(src), Win(dst)})
-        Run({Win(setFile), "folders", "/RUN"}, untilLogOf:={Win(src), Win(onlyFolders)})
+        Run({Win(setFile), "files", "/RUN"}, stopWhen:=LogWritten(Win(src), Win(dst)))
+        Run({Win(setFile), "folders", "/RUN"}, stopWhen:=LogWritten(Win(src), Win(onlyFolders)))
 
         Dim placeholder = New FileInfo(Path.Combine(dst, "d", "big.bin.1.95KB.txt"))
         Assert.Equal(0, placeholder.Length)

@@ -37,22 +37,25 @@ Friend Module Launch
     End Function
 
     ''' <summary>
-    ''' Runs FitCopy with the arguments. With untilLogOf, the program is stopped once the log of that
-    ''' source and destination is written (a settings-set launch does not end by itself); otherwise it
+    ''' Runs FitCopy with the arguments and returns what it wrote on standard error. With stopWhen, the
+    ''' program is stopped once that holds (a settings-set launch does not end by itself); otherwise it
     ''' must exit by itself.
     ''' </summary>
-    Friend Sub Run(args As String(), Optional untilLogOf As String() = Nothing)
-        If untilLogOf IsNot Nothing Then IO.File.Delete(LogPath(untilLogOf(0), untilLogOf(1)))
+    Friend Function Run(args As String(), Optional stopWhen As Func(Of Boolean) = Nothing) As String
         Dim quoted = String.Join(" ", args.Select(Function(a) "'" & a & "'"))
         Dim info As New ProcessStartInfo("bash", "'" & Path.Combine(RepoRoot, "fitcopy") & "' " & quoted) With {
             .UseShellExecute = False, .RedirectStandardError = True}
+        Dim errors As New StringBuilder
         Using p = Process.Start(info)
             AddHandler p.ErrorDataReceived, Sub(sender, e)
+                                                SyncLock errors
+                                                    errors.AppendLine(e.Data)
+                                                End SyncLock
                                             End Sub
             p.BeginErrorReadLine()
             Dim limit = DateTime.Now.AddSeconds(60)
             Do Until p.HasExited OrElse DateTime.Now > limit
-                If untilLogOf IsNot Nothing AndAlso IO.File.Exists(LogPath(untilLogOf(0), untilLogOf(1))) Then
+                If stopWhen IsNot Nothing AndAlso stopWhen() Then
                     Threading.Thread.Sleep(500)
                     p.Kill()
                     ' Under xvfb-run, Mono is a child of the script: stop it too.
@@ -61,9 +64,24 @@ Friend Module Launch
                 End If
                 Threading.Thread.Sleep(100)
             Loop
-            Assert.True(p.HasExited OrElse untilLogOf IsNot Nothing, "FitCopy did not exit")
+            Assert.True(p.HasExited OrElse stopWhen IsNot Nothing, "FitCopy did not exit")
+            p.WaitForExit()
         End Using
-    End Sub
+        SyncLock errors
+            Return errors.ToString()
+        End SyncLock
+    End Function
+
+    ''' <summary>Stops a run once the log of that source and destination is written.</summary>
+    Friend Function LogWritten(src As String, dst As String) As Func(Of Boolean)
+        Return Function() IO.File.Exists(LogPath(src, dst))
+    End Function
+
+    ''' <summary>The arguments of a command line, as a shell splits them ("…" kept together).</summary>
+    Friend Function SplitArgs(commandLine As String) As String()
+        Return RegularExpressions.Regex.Matches(commandLine, """[^""]*""|\S+").Cast(Of RegularExpressions.Match)().
+            Select(Function(m) m.Value.Trim(""""c)).ToArray()
+    End Function
 
     ''' <summary>Where the program writes the log of a source and destination (Form1.GetLogPath).</summary>
     Friend Function LogPath(src As String, dst As String) As String
