@@ -98,4 +98,23 @@ Friend Module Launch
         Dim t = GetType(C_設定2).Assembly.GetType("FitCopy." & moduleName)
         Return t.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, args)
     End Function
+
+    ''' <summary>Closes the message boxes that the code shows (Process.Start fails here) while it waits.</summary>
+    Friend Function CloseMessageBoxes() As Timer
+        Dim closer As New Timer With {.Interval = 200}
+        AddHandler closer.Tick, Sub()
+                                    For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) TypeOf f Is Form_MsgBox OrElse f.GetType().Name = "MessageBoxForm").ToList()
+                                        box.Close()
+                                    Next
+                                End Sub
+        closer.Start()
+        Return closer
+    End Function
+
+    ''' <summary>What a command prints.</summary>
+    Friend Function Output(command As String, arguments As String) As String
+        Using p = Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Return p.StandardOutput.ReadToEnd()
+        End Using
+    End Function
 End Module

@@ -6,18 +6,6 @@ Imports System.Text
 ''' </summary>
 Public Class ShortcutAndEndActionTests
 
-    ''' <summary>Closes the message boxes that the code shows (Process.Start fails here) while it waits.</summary>
-    Private Shared Function CloseMessageBoxes() As Timer
-        Dim closer As New Timer With {.Interval = 200}
-        AddHandler closer.Tick, Sub()
-                                    For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) TypeOf f Is Form_MsgBox OrElse f.GetType().Name = "MessageBoxForm").ToList()
-                                        box.Close()
-                                    Next
-                                End Sub
-        closer.Start()
-        Return closer
-    End Function
-
     ''' <summary>Makes a .bat with the shortcut dialog, as its bat作成 button does, and returns its text.</summary>
     Private Shared Function MakeBat(パラメータ As String, 設定集合の場合 As Boolean) As String
         Dim folder = NewFolder()
@@ -112,10 +100,4 @@ Public Class ShortcutAndEndActionTests
         Assert.Contains("""FitCopy (終了時=スタンバイ)""", titles)
         Assert.Contains("ExitWindowsEx(flags=0x8, reason=0)", Run({src, dst, "/RUN", "/ED", "/PD"}))
     End Sub
-
-    Private Shared Function Output(command As String, arguments As String) As String
-        Using p = Process.Start(New ProcessStartInfo(command, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Return p.StandardOutput.ReadToEnd()
-        End Using
-    End Function
 End Class
