@@ -18,7 +18,7 @@ Public Class Form複写先入力支援
     Private Sub サブフォルダ設定()
         With Me.ComboBoxサブフォルダ
             .Items.Clear()
-            Dim FolderPath() As String = Split(元フォルダ, "\")
+            Dim FolderPath() As String = 元フォルダ.Split("\"c, IO.Path.DirectorySeparatorChar)
 
             Dim サブフォルダ As String = ""
             ' Index 0 (the drive part) is skipped, so each item is a tail of the source path. For

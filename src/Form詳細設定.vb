@@ -1,4 +1,9 @@
 Public Class Form詳細設定
+    Private 表示済み As Boolean = False
+
+    Private Sub Form詳細設定_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+        表示済み = True
+    End Sub
 
     Private Sub Form詳細設定_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         設定反映()
@@ -118,7 +123,9 @@ Public Class Form詳細設定
     End Sub
 
     Private Sub ComboBox適用限度_TextChanged(sender As Object, e As EventArgs) Handles ComboBox適用サイズ.TextChanged
-        G_適用サイズ = ComboBox適用サイズ.Text
+        ' The designer's text (10M) is set while the form is built, before Load shows the setting's
+        ' own size; only text changed once the form is shown is stored.
+        If 表示済み Then G_適用サイズ = ComboBox適用サイズ.Text
     End Sub
 
     Private Sub Button複写対象の選択_Click(sender As Object, e As EventArgs) Handles Button複写対象の選択.Click
@@ -192,6 +199,7 @@ Public Class Form詳細設定
     End Sub
 
     Private Sub ComboBox短切サイズ_TextChanged(sender As Object, e As EventArgs) Handles ComboBox短切サイズ.TextChanged
+        If 表示済み Then G_短切サイズ = ComboBox短切サイズ.Text
         設定変更した()
     End Sub
 
@@ -219,11 +227,12 @@ Public Class Form詳細設定
     End Sub
 
     ''' <summary>
-    ''' CanFocus is false while the form is hidden or disabled, as during Load. Assignments made by
-    ''' 設定反映 then update the globals without setting G_設定変更した.
+    ''' Nothing counts as a change before Shown (under Mono CanFocus is already True during Load), nor
+    ''' while the form is hidden or disabled. Assignments made by 設定反映 during Load then update the
+    ''' globals without setting G_設定変更した.
     ''' </summary>
     Private Sub 設定変更した()
-        If Me.CanFocus Then
+        If 表示済み AndAlso Me.CanFocus Then
             G_設定変更した = True
             Button設定保存visible()
         End If

@@ -390,7 +390,7 @@ Module Module1
     End Function
     ''' <summary>
     ''' "[USB]:\data" finds "]:\" at 5, so the label is "USB". With the drive "E:\" it returns
-    ''' "E:\data". Drive-letter, UNC and backslash-rooted paths are returned unchanged, and an unknown label gives "".
+    ''' "E:\data". Drive-letter, UNC and rooted paths ("\…", or "/…" where that is the separator) are returned unchanged, and an unknown label gives "".
     ''' </summary>
     Public Function ボリューム名形式pathを通常pathに(path As String) As String
         If 通常形式pathである(path) Then Return path
@@ -409,7 +409,7 @@ Module Module1
         If Mid(path, 2, 2) = ":\" Then
             Dim ドライブ文字 As Char = Mid(path, 1, 1).ToUpper
             If ドライブ文字 >= "A" AndAlso ドライブ文字 <= "Z" Then Return True
-        ElseIf Left(path, 1) = "\" Then
+        ElseIf Left(path, 1) = "\" OrElse Left(path, 1) = IO.Path.DirectorySeparatorChar Then
             Return True
         End If
         Return False

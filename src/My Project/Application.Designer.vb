@@ -14,9 +14,16 @@ Namespace My
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.FitCopy.Form1
-            ' Under Mono a main form closed while Application.DoEvents runs does not end the message
-            ' loop; ending the thread's loop here lets the program exit.
-            AddHandler Me.MainForm.FormClosed, Sub(sender, e) Global.System.Windows.Forms.Application.ExitThread()
+            ' Under Mono the forms it owns get no FormClosed when it closes (the settings list saves its
+            ' pane there), and a main form closed while Application.DoEvents runs does not end the
+            ' message loop: close them, then end the thread's loop so that the program exits.
+            AddHandler Me.MainForm.FormClosed,
+                Sub(sender, e)
+                    For Each owned In Me.MainForm.OwnedForms
+                        owned.Close()
+                    Next
+                    Global.System.Windows.Forms.Application.ExitThread()
+                End Sub
         End Sub
     End Class
 End Namespace
