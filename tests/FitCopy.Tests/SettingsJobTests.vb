@@ -19,6 +19,25 @@ Public Class SettingsJobTests
         Return file
     End Function
 
+    ''' <summary>
+    ''' Settings A and B in root\set.fitcopy, each copying its own source folder (holding A.txt or
+    ''' B.txt) into its own empty destination.
+    ''' </summary>
+    Private Shared Function TwoCopyingSettings(root As String) As String
+        Dim sets As New C_設定2
+        For Each name In {"A", "B"}
+            Put(Path.Combine(root, "src" & name, name & ".txt"), name)
+            Directory.CreateDirectory(Path.Combine(root, "dst" & name))
+            G_元フォルダ = Win(Path.Combine(root, "src" & name)) : G_先フォルダ = Win(Path.Combine(root, "dst" & name))
+            G_削除指示 = False : G_適用COPYする = False : G_短切COPYする = False : G_空虚COPYする = False
+            G_選抜する = False : G_除外する = False
+            sets.登録(name)
+        Next
+        Dim file = Path.Combine(root, "set.fitcopy")
+        sets.Write(file)
+        Return file
+    End Function
+
     Private Shared Function Register(name As String, Optional copy As Boolean = False, Optional rename As Boolean = False) As Button
         Using form As New Form設定登録 With {.複写モード = copy, .RenameMode = rename}
             form.Show()
@@ -127,17 +146,8 @@ Public Class SettingsJobTests
     <Fact>
     Public Sub SeriesRunsEachTickedSettingInTurn()
         Dim root = NewFolder()
-        Dim sets As New C_設定2
-        For Each name In {"A", "B"}
-            Put(Path.Combine(root, "src" & name, name & ".txt"), name)
-            Directory.CreateDirectory(Path.Combine(root, "dst" & name))
-            G_元フォルダ = Win(Path.Combine(root, "src" & name)) : G_先フォルダ = Win(Path.Combine(root, "dst" & name))
-            G_削除指示 = False : G_適用COPYする = False : G_短切COPYする = False : G_空虚COPYする = False
-            G_選抜する = False : G_除外する = False : G_終了動作種別 = ""
-            sets.登録(name)
-        Next
-        sets.Write(Path.Combine(root, "set.fitcopy"))
-        設定2.load(Path.Combine(root, "set.fitcopy"))
+        G_終了動作種別 = ""
+        設定2.load(TwoCopyingSettings(root))
         Using list As New Form設定リスト
             list.Show()
             Dim names = CType(GetType(Form設定リスト).GetField("連続実行設定名", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(list), List(Of String))
@@ -151,19 +161,10 @@ Public Class SettingsJobTests
     <Fact>
     Public Sub SetLaunchRunsTheFirstNameAndOpensTheSeriesWithTheRest()
         Dim root = NewFolder()
-        Dim sets As New C_設定2
-        For Each name In {"A", "B"}
-            Put(Path.Combine(root, "src" & name, name & ".txt"), name)
-            Directory.CreateDirectory(Path.Combine(root, "dst" & name))
-            G_元フォルダ = Win(Path.Combine(root, "src" & name)) : G_先フォルダ = Win(Path.Combine(root, "dst" & name))
-            G_削除指示 = False : G_適用COPYする = False : G_短切COPYする = False : G_空虚COPYする = False
-            G_選抜する = False : G_除外する = False
-            sets.登録(name)
-        Next
-        sets.Write(Path.Combine(root, "set.fitcopy"))
+        Dim setFile = TwoCopyingSettings(root)
         Dim windows = ""
 
-        Run({Win(Path.Combine(root, "set.fitcopy")), "A|B", "/RUN"},
+        Run({Win(setFile), "A|B", "/RUN"},
             stopWhen:=Function()
                           windows = Output("xwininfo", "-root -tree")
                           Return LogWritten(Win(Path.Combine(root, "srcA")), Win(Path.Combine(root, "dstA")))() AndAlso
