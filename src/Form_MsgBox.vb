@@ -14,6 +14,8 @@ Public Class Form_MsgBox
             Case MessageBoxButtons.YesNo
                 Me.ButtonOK.Text = "Yes"
                 Me.ButtonCancel.Text = "No"
+                Me.ButtonOK.DialogResult = DialogResult.Yes
+                Me.ButtonCancel.DialogResult = DialogResult.No
         End Select
         Me.Text = title
         Me.TextboxMsg.Text = "　" & msg

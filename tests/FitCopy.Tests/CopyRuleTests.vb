@@ -2,7 +2,7 @@ Imports System.Reflection
 
 ''' <summary>
 ''' The rules the copy jobs rest on: sizes, the size suffix of shortcut and placeholder names, elapsed
-''' time, the pick list, and the relative paths between source and destination.
+''' time, the pick list, the relative paths between source and destination, and the close confirmation.
 ''' </summary>
 Public Class CopyRuleTests
 
@@ -81,5 +81,17 @@ Public Class CopyRuleTests
         base.基本登録("/tmp/b")
         Assert.Equal("/tmp/b", base.Get絶対path(""))
         Assert.Equal("/tmp/b/d/f", base.Get絶対path("d/f"))
+    End Sub
+
+    <Fact>
+    Public Sub CloseConfirmationDuringARunAnswersYesOrNo()
+        For Each answer In {DialogResult.Yes, DialogResult.No}
+            Using box As New Form_MsgBox("実行中です中止しますか", "終了確認", MessageBoxButtons.YesNo), click As New Timer With {.Interval = 200}
+                Dim button = If(answer = DialogResult.Yes, box.ButtonOK, box.ButtonCancel)
+                AddHandler click.Tick, Sub() button.PerformClick()
+                click.Start()
+                Assert.Equal(answer, box.ShowDialog())
+            End Using
+        Next
     End Sub
 End Class
