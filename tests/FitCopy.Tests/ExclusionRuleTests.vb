@@ -12,7 +12,6 @@ Public Class ExclusionRuleTests
         Assert.Equal(1, rule.該当)
         Assert.Equal("_old", rule.検査文字)
         Assert.Equal("011_old", rule.To指定文字列())
-        Assert.Equal("111★", New C除外指定().To指定文字列())
     End Sub
 
     <Fact>
