@@ -131,12 +131,11 @@ Public Class Form1
 								除外指定.From指定文字列(G_除外指定文字列)
 							Case "T"
 								G_適用COPYする = True
-								' Only one character after the letter is kept, e.g. "/T12" gives
-								' "1".
-								G_適用サイズ = Mid(s, 2, 1)
+								' The whole rest of the switch is the size, e.g. "/T10M" gives "10M".
+								G_適用サイズ = Mid(s, 2)
 							Case "K"
 								G_短切COPYする = True
-								G_短切サイズ = Mid(s, 2, 1)
+								G_短切サイズ = Mid(s, 2)
 						End Select
 				End Select
 			Else

@@ -39,21 +39,22 @@ Public Class ShortcutAndEndActionTests
     <Fact>
     Public Sub BatFileForAJobRunsItFromTheStartCommand()
         Dim root = NewFolder()
-        Put(Path.Combine(root, "src", "a.txt"), "a")
+        Put(Path.Combine(root, "src", "a.txt"), New String("a"c, 2000))
         Directory.CreateDirectory(Path.Combine(root, "dst"))
         G_元フォルダ = Win(Path.Combine(root, "src"))
         G_先フォルダ = Win(Path.Combine(root, "dst"))
         G_削除指示 = True : G_ごみ箱に削除したファイルを残さない = True
-        G_適用COPYする = False : G_短切COPYする = False : G_選抜する = False : G_除外する = False
+        G_適用COPYする = False : G_短切COPYする = True : G_短切サイズ = "500K" : G_選抜する = False : G_除外する = False
         G_進行状況ダイアログを表示しない = True
         Dim main As New Form1
 
         Dim bat = MakeBat(main.パラメータ文字列作成(), False)
 
         Dim exe = QstrQ(Application.ExecutablePath) & " "
-        Assert.Equal(exe & G_元フォルダ & " " & G_先フォルダ & " /PURGE /PD /RUN /EC" & vbCrLf, bat)
+        Assert.Equal(exe & G_元フォルダ & " " & G_先フォルダ & " /PURGE /K500K /PD /RUN /EC" & vbCrLf, bat)
         Run(SplitArgs(bat.Substring(exe.Length)))
-        Assert.True(File.Exists(Path.Combine(root, "dst", "a.txt")))
+        ' Below 500K, the file is copied whole, as a run from the window does.
+        Assert.Equal(2000, New FileInfo(Path.Combine(root, "dst", "a.txt")).Length)
     End Sub
 
     <Fact>
