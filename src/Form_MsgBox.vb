@@ -19,9 +19,9 @@ Public Class Form_MsgBox
         End Select
         Me.Text = title
         Me.TextboxMsg.Text = "　" & msg
-        Me.width計算(msg)
     End Sub
     Private Sub FormMsgBox_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.width計算(Mid(Me.TextboxMsg.Text, 2))
         Formをマウス位置に配置(Me, Me.ButtonOK)
     End Sub
     Private Sub width計算(ByVal txt As String)

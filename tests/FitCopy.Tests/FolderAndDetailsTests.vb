@@ -2,9 +2,18 @@ Imports System.Reflection
 
 ''' <summary>
 ''' The folder boxes (Class_FolderCombo on a real form), the destination assist, and the details window's
-''' mode switches.
+''' mode switches, and the message box that a help page's failed start shows.
 ''' </summary>
 Public Class FolderAndDetailsTests
+
+    <Fact>
+    Public Sub TwoLineMessageShowsBothLines()
+        Using box As New Form_MsgBox("\doc\index.html" & vbNewLine & "ファイルが見つかりません", "Process Start", MessageBoxButtons.OK)
+            box.Show()
+            Application.DoEvents()
+            Assert.True(box.TextboxMsg.Height >= 2 * TextRenderer.MeasureText("ファイル", box.TextboxMsg.Font).Height, box.TextboxMsg.Height.ToString())
+        End Using
+    End Sub
 
     <Fact>
     Public Sub FolderBoxListsSubfoldersGoesUpAndTakesADroppedFolder()
