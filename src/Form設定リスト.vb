@@ -136,7 +136,7 @@ Public Class Form設定リスト
     End Sub
     Public Sub Open連続処理()
         Dim f As New Form連続処理()
-        With Form連続処理
+        With f
             .連続実行設定名 = Me.連続実行設定名
             .Location = Me.Location
             .Height = Me.Height

@@ -159,6 +159,30 @@ Public Class SettingsJobTests
     End Sub
 
     <Fact>
+    Public Sub ClosingTheSeriesDialogAfterAnEarlierSeriesRunsNothing()
+        Dim root = NewFolder()
+        G_終了動作種別 = "" : G_設定名 = "B"
+        設定2.load(TwoCopyingSettings(root))
+        Dim copied = Path.Combine(root, "dstB", "B.txt")
+        Dim answer As Action(Of Form連続処理) = Sub(series) series.Button連続実行.PerformClick()
+        Using list As New Form設定リスト, answering As New Timer With {.Interval = 200}
+            AddHandler answering.Tick, Sub()
+                                           For Each series In Application.OpenForms.OfType(Of Form連続処理)().ToList()
+                                               answer(series)
+                                           Next
+                                       End Sub
+            answering.Start()
+            list.Show()
+            list.Open連続処理()
+            Assert.True(File.Exists(copied))
+            File.Delete(copied)
+            answer = Sub(series) series.Close()
+            list.Open連続処理()
+        End Using
+        Assert.False(File.Exists(copied))
+    End Sub
+
+    <Fact>
     Public Sub SetLaunchRunsTheFirstNameAndOpensTheSeriesWithTheRest()
         Dim root = NewFolder()
         Dim setFile = TwoCopyingSettings(root)
