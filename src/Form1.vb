@@ -51,6 +51,9 @@ Public Class Form1
 
 	Private Sub Form1_Shown(sender As Object, e As EventArgs) Handles Me.Shown
 		表示済み = True
+		If My.Settings.詳細設定表示 Then
+			Call 詳細設定表示()
+		End If
 		' When launched with a settings set, /RUN does not start a run from here.
 		If 設定起動.設定起動指令 Then
 			Call 設定リスト表示()
@@ -65,9 +68,6 @@ Public Class Form1
 			My.Application.DoEvents()
 		End If
 
-		If My.Settings.詳細設定表示 Then
-			Call 詳細設定表示()
-		End If
 		If My.Settings.詳細設定表示 Then
 		End If
 	End Sub

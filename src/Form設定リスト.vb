@@ -163,10 +163,10 @@ Public Class Form設定リスト
                 Do
                     Application.DoEvents()
                     Threading.Thread.Sleep(500)
-                    If Not 実行中 Then Exit Do
                     ' An abort skips all remaining settings, not just the current one, and still
                     ' reaches 終了処理.
                     If 中断指示 Then Exit For
+                    If Not 実行中 Then Exit Do
                 Loop
             Next
         End With

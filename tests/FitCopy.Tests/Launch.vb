@@ -39,12 +39,13 @@ Friend Module Launch
     ''' <summary>
     ''' Runs FitCopy with the arguments and returns what it wrote on standard error. With stopWhen, the
     ''' program is stopped once that holds (a settings-set launch does not end by itself); otherwise it
-    ''' must exit by itself.
+    ''' must exit by itself with code 0. With dataHome, its saved settings (user.config) are kept there.
     ''' </summary>
-    Friend Function Run(args As String(), Optional stopWhen As Func(Of Boolean) = Nothing) As String
+    Friend Function Run(args As String(), Optional stopWhen As Func(Of Boolean) = Nothing, Optional dataHome As String = Nothing) As String
         Dim quoted = String.Join(" ", args.Select(Function(a) "'" & a & "'"))
         Dim info As New ProcessStartInfo("bash", "'" & Path.Combine(RepoRoot, "fitcopy") & "' " & quoted) With {
             .UseShellExecute = False, .RedirectStandardError = True}
+        If dataHome IsNot Nothing Then info.EnvironmentVariables("XDG_DATA_HOME") = dataHome
         Dim errors As New StringBuilder
         Using p = Process.Start(info)
             AddHandler p.ErrorDataReceived, Sub(sender, e)
@@ -66,6 +67,7 @@ Friend Module Launch
             Loop
             Assert.True(p.HasExited OrElse stopWhen IsNot Nothing, "FitCopy did not exit")
             p.WaitForExit()
+            If stopWhen Is Nothing Then Assert.Equal(0, p.ExitCode)
         End Using
         SyncLock errors
             Return errors.ToString()

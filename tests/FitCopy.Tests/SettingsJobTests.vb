@@ -159,6 +159,30 @@ Public Class SettingsJobTests
     End Sub
 
     <Fact>
+    Public Sub SeriesAbortedInItsFirstSettingLeavesTheRestUntouched()
+        Dim root = NewFolder()
+        G_終了動作種別 = ""
+        設定2.load(TwoCopyingSettings(root))
+        Directory.Delete(Path.Combine(root, "srcA"), True)
+        ' Run in this process, the program keeps its logs beside its own copy here.
+        Dim logOf = Function(name As String) Path.Combine(Logフォルダ(), 禁止文字を全角化(Win(Path.Combine(root, "src" & name)) & "➡" & Win(Path.Combine(root, "dst" & name))) & ".txt")
+        Put(logOf("B"), "earlier run")
+        Using list As New Form設定リスト
+            list.Show()
+            Dim names = CType(GetType(Form設定リスト).GetField("連続実行設定名", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(list), List(Of String))
+            names.AddRange({"A", "B"})
+            GetType(Form設定リスト).GetMethod("連続実行", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, Nothing)
+            ' The series ends at the abort; the aborted run still finishes and writes its log.
+            Do While 実行中
+                Application.DoEvents()
+            Loop
+        End Using
+        Assert.Contains("コピー元フォルダ不在", File.ReadAllText(logOf("A"), Text.Encoding.GetEncoding(932)))
+        Assert.Equal("earlier run", File.ReadAllText(logOf("B")))
+        Assert.False(File.Exists(Path.Combine(root, "dstB", "B.txt")))
+    End Sub
+
+    <Fact>
     Public Sub ClosingTheSeriesDialogAfterAnEarlierSeriesRunsNothing()
         Dim root = NewFolder()
         G_終了動作種別 = "" : G_設定名 = "B"

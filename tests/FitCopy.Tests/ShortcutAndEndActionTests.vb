@@ -87,6 +87,22 @@ Public Class ShortcutAndEndActionTests
     End Sub
 
     <Fact>
+    Public Sub RunThatClosesTheWindowExitsCleanlyWhenTheDetailsWindowWasLeftOpen()
+        Dim root = NewFolder()
+        Put(Path.Combine(root, "src", "a.txt"), "a")
+        Dim copied = Path.Combine(root, "dst", "a.txt")
+        Directory.CreateDirectory(Path.Combine(root, "dst"))
+        Dim args = {Win(Path.Combine(root, "src")), Win(Path.Combine(root, "dst")), "/RUN", "/EC", "/PD"}
+        Run(args, dataHome:=root)
+        Dim config = Directory.GetFiles(root, "user.config", SearchOption.AllDirectories).Single()
+        File.WriteAllText(config, RegularExpressions.Regex.Replace(File.ReadAllText(config), "(詳細設定表示""[^>]*>\s*<value>)False", "$1True"))
+        File.Delete(copied)
+
+        Run(args, dataHome:=root)
+        Assert.True(File.Exists(copied))
+    End Sub
+
+    <Fact>
     Public Sub EndActionSwitchesShowInTheTitleAndShutDownGoesToTheStandIn()
         Dim root = NewFolder()
         Dim src = Win(Path.Combine(root, "src"))
