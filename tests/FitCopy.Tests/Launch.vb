@@ -85,9 +85,12 @@ Friend Module Launch
             Select(Function(m) m.Value.Trim(""""c)).ToArray()
     End Function
 
-    ''' <summary>Where the program writes the log of a source and destination (Form1.GetLogPath).</summary>
-    Friend Function LogPath(src As String, dst As String) As String
-        Return Path.Combine(ExeFolder, "log", 禁止文字を全角化(src & "➡" & dst) & ".txt")
+    ''' <summary>
+    ''' Where the program writes the log of a source and destination (Form1.GetLogPath): by default, the
+    ''' built program's log folder; run in this process, its log folder is Logフォルダ().
+    ''' </summary>
+    Friend Function LogPath(src As String, dst As String, Optional logFolder As String = Nothing) As String
+        Return Path.Combine(If(logFolder, Path.Combine(ExeFolder, "log")), 禁止文字を全角化(src & "➡" & dst) & ".txt")
     End Function
 
     ''' <summary>The log of the last run of a source and destination, written in code page 932.</summary>

@@ -38,6 +38,12 @@ Public Class SettingsJobTests
         Return file
     End Function
 
+    ''' <summary>Runs the named settings as a series, as the series dialog's 連続実行 hands them on.</summary>
+    Private Shared Sub RunSeries(list As Form設定リスト, ParamArray names() As String)
+        CType(GetType(Form設定リスト).GetField("連続実行設定名", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(list), List(Of String)).AddRange(names)
+        GetType(Form設定リスト).GetMethod("連続実行", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, Nothing)
+    End Sub
+
     Private Shared Function Register(name As String, Optional copy As Boolean = False, Optional rename As Boolean = False) As Button
         Using form As New Form設定登録 With {.複写モード = copy, .RenameMode = rename}
             form.Show()
@@ -150,9 +156,7 @@ Public Class SettingsJobTests
         設定2.load(TwoCopyingSettings(root))
         Using list As New Form設定リスト
             list.Show()
-            Dim names = CType(GetType(Form設定リスト).GetField("連続実行設定名", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(list), List(Of String))
-            names.AddRange({"A", "B"})
-            GetType(Form設定リスト).GetMethod("連続実行", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, Nothing)
+            RunSeries(list, "A", "B")
         End Using
         Assert.Equal("A", File.ReadAllText(Path.Combine(root, "dstA", "A.txt")))
         Assert.Equal("B", File.ReadAllText(Path.Combine(root, "dstB", "B.txt")))
@@ -163,22 +167,26 @@ Public Class SettingsJobTests
         Dim root = NewFolder()
         G_終了動作種別 = ""
         設定2.load(TwoCopyingSettings(root))
-        Directory.Delete(Path.Combine(root, "srcA"), True)
-        ' Run in this process, the program keeps its logs beside its own copy here.
-        Dim logOf = Function(name As String) Path.Combine(Logフォルダ(), 禁止文字を全角化(Win(Path.Combine(root, "src" & name)) & "➡" & Win(Path.Combine(root, "dst" & name))) & ".txt")
-        Put(logOf("B"), "earlier run")
-        Using list As New Form設定リスト
-            list.Show()
-            Dim names = CType(GetType(Form設定リスト).GetField("連続実行設定名", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(list), List(Of String))
-            names.AddRange({"A", "B"})
-            GetType(Form設定リスト).GetMethod("連続実行", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, Nothing)
-            ' The series ends at the abort; the aborted run still finishes and writes its log.
-            Do While 実行中
-                Application.DoEvents()
-            Loop
-        End Using
-        Assert.Contains("コピー元フォルダ不在", File.ReadAllText(logOf("A"), Text.Encoding.GetEncoding(932)))
-        Assert.Equal("earlier run", File.ReadAllText(logOf("B")))
+        ' Run in this process, the program keeps its logs in Logフォルダ().
+        Dim logB = Put(LogPath(Win(Path.Combine(root, "srcB")), Win(Path.Combine(root, "dstB")), Logフォルダ()), "earlier run")
+        ' 中断 (Form1.Button中断_Click) comes as A's run ends.
+        Dim worker = FitCopy.My.MyProject.Forms.Form1.BackgroundWorker1
+        Dim abort As ComponentModel.RunWorkerCompletedEventHandler = Sub() 中断指示 = True
+        AddHandler worker.RunWorkerCompleted, abort
+        Try
+            Using list As New Form設定リスト
+                list.Show()
+                RunSeries(list, "A", "B")
+                ' Any run that the series started has ended before the files are read.
+                Do While 実行中
+                    Application.DoEvents()
+                Loop
+            End Using
+        Finally
+            RemoveHandler worker.RunWorkerCompleted, abort
+        End Try
+        Assert.Equal("A", File.ReadAllText(Path.Combine(root, "dstA", "A.txt")))
+        Assert.Equal("earlier run", File.ReadAllText(logB))
         Assert.False(File.Exists(Path.Combine(root, "dstB", "B.txt")))
     End Sub
 
