@@ -220,6 +220,7 @@ Module Module_Copy
             ' The old target is moved aside first under a name stamped to the second, which frees
             ' the path for the copy.
             Dim backupPath As String = fj.新先path + ".backup!" + Now.ToString("yyyy_MM_dd_HH_mm_ss")
+            Dim 複写成功 As Boolean = True
             MoveRtn(fj.新先path, backupPath)
             If fj.短切する Then
                 MsgOut("[⇨更新リンク]" + fj.日付表記 + fj.相対path)
@@ -229,11 +230,11 @@ Module Module_Copy
                 空虚copy(fj)
             Else
                 MsgOut("[○更新保存]" + fj.日付表記 + fj.相対path)
-                通常Copy(fj.元path, fj.新先path)
+                複写成功 = 通常Copy(fj.元path, fj.新先path)
             End If
-            ' On abort the backup stays in place. Otherwise it is deleted permanently, bypassing
-            ' the recycle bin.
-            If 中断指示 Then Exit Sub
+            ' On abort, or when the copy failed, the backup stays in place. Otherwise it is deleted
+            ' permanently, bypassing the recycle bin.
+            If 中断指示 OrElse Not 複写成功 Then Exit Sub
             ファイル削除(backupPath, True)
         Else
             ' ここになることはないはず。
@@ -301,7 +302,7 @@ Module Module_Copy
         End Try
     End Sub
 
-    Public Sub 通常Copy(元path As String, 先path As String)
+    Public Function 通常Copy(元path As String, 先path As String) As Boolean
         Dim uiopt As UIOption
         If G_進行状況ダイアログを表示しない Then
             uiopt = UIOption.OnlyErrorDialogs
@@ -312,8 +313,10 @@ Module Module_Copy
             My.Computer.FileSystem.CopyFile(元path, 先path, uiopt, UICancelOption.ThrowException)
         Catch ex As Exception
             ErrorMsg("元=" & 元path & "  | 先=" & 先path & " | " & ex.Message, "Copy Error")
+            Return False
         End Try
-    End Sub
+        Return True
+    End Function
 
     ''' <summary>
     ''' If the shortcut cannot be written, an empty file is written at the same path without ".lnk",
@@ -369,8 +372,12 @@ Module Module_Copy
         Return サイズ表記付Path(先path, filesize) + ".txt"
     End Function
 
+    ''' <summary>
+    ''' The size goes in brackets before the extension, the form that サイズ付加名調査 reads back: "a.mp4"
+    ''' becomes "a (1.46GB).mp4".
+    ''' </summary>
     Private Function サイズ表記付Path(先path As String, filesize As Long) As String
-        Return 先path + "." + ファイルサイズ表記(filesize)
+        Return System.IO.Path.Combine(System.IO.Path.GetDirectoryName(先path), System.IO.Path.GetFileNameWithoutExtension(先path) + " (" + ファイルサイズ表記(filesize) + ")" + System.IO.Path.GetExtension(先path))
     End Function
 
     ''' <summary>
@@ -714,15 +721,15 @@ Module Module_Copy
                 アクセス日 = .LastAccessTime
             End With
             日付表記 = "(" + 更新日.ToString("yyyy/MM/dd") + ") "
-            ' A shortcut is made only when the file is strictly larger than 短切size. The suffix is
-            ' appended to the full name, e.g. "a.mp4" becomes "a.mp4.1.46GB.lnk".
+            ' A shortcut is made only when the file is strictly larger than 短切size. The size goes
+            ' before the extension and ".lnk" after it, e.g. "a.mp4" becomes "a (1.46GB).mp4.lnk".
             If G_短切COPYする AndAlso FileSize > 短切size Then
                 短切する = True
                 新先path = 短切filePath(新先path, FileSize)
             Else
                 短切する = False
             End If
-            ' In 空虚 mode the ".<size>.txt" suffix is added to whatever path was built above.
+            ' In 空虚 mode the size and ".txt" are added to whatever path was built above.
             If G_空虚COPYする Then
                 新先path = 空虚filePath(新先path, FileSize)
             End If

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Each copy job end to end: FitCopy started from the command line (or with a settings set), then the
-''' destination tree and the log read.
+''' destination tree and the log read. A test that holds the run or a file while it runs runs the main
+''' window in this process.
 ''' </summary>
 Public Class CopyJobTests
     Implements IDisposable
@@ -19,6 +20,32 @@ Public Class CopyJobTests
 
     Private Sub RunWith(ParamArray switches() As String)
         Run({Win(src), Win(dst)}.Concat(switches).Concat({"/RUN", "/EC", "/PD"}).ToArray())
+    End Sub
+
+    ''' <summary>A plain copy of src into dst in the globals that a run in this process reads.</summary>
+    Private Sub PlainJob()
+        G_元フォルダ = Win(src) : G_先フォルダ = Win(dst) : G_終了動作種別 = ""
+        G_削除指示 = False : G_適用COPYする = False : G_短切COPYする = False : G_空虚COPYする = False
+        G_選抜する = False : G_除外する = False
+    End Sub
+
+    Private Shared Sub WaitForTheRun()
+        Do While 実行中
+            Application.DoEvents()
+        Loop
+    End Sub
+
+    <Fact>
+    Public Sub UpdateThatCannotCopyKeepsTheOldTarget()
+        Dim source = Put(Path.Combine(src, "f.txt"), "new")
+        File.SetLastWriteTime(Put(Path.Combine(dst, "f.txt"), "old"), New Date(2020, 1, 1))
+        PlainJob()
+        ' Another program holds the source, so its copy fails.
+        Using lock As New FileStream(source, FileMode.Open, FileAccess.Read, FileShare.None), main As New Form1
+            main.単独実行()
+            WaitForTheRun()
+        End Using
+        Assert.Equal("old", File.ReadAllText(Directory.GetFiles(dst).Single()))
     End Sub
 
     <Fact>
@@ -91,7 +118,7 @@ Public Class CopyJobTests
         Run({Win(setFile), "files", "/RUN"}, stopWhen:=LogWritten(Win(src), Win(dst)))
         Run({Win(setFile), "folders", "/RUN"}, stopWhen:=LogWritten(Win(src), Win(onlyFolders)))
 
-        Dim placeholder = New FileInfo(Path.Combine(dst, "d", "big.bin.1.95KB.txt"))
+        Dim placeholder = New FileInfo(Path.Combine(dst, "d", "big (1.95KB).bin.txt"))
         Assert.Equal(0, placeholder.Length)
         Assert.Equal(New Date(2021, 5, 6, 7, 8, 9), placeholder.LastWriteTime)
         Assert.True(Directory.Exists(Path.Combine(onlyFolders, "d")))

@@ -20,16 +20,16 @@ Public Class ShortcutAndEndActionTests
     End Function
 
     <Fact>
-    Public Sub ShortcutFallbackIsAnEmptyFileWithTheSourceDates()
+    Public Sub ShortcutFallbackIsAnEmptyFileWithTheSourceDatesThatAPurgeKeeps()
         Dim root = NewFolder()
         Dim big = Put(Path.Combine(root, "src", "big.bin"), New String("x"c, 2000))
         File.SetLastWriteTime(big, New Date(2021, 5, 6, 7, 8, 9))
         Put(Path.Combine(root, "src", "s.txt"), "x")
         Directory.CreateDirectory(Path.Combine(root, "dst"))
 
-        Run({Win(Path.Combine(root, "src")), Win(Path.Combine(root, "dst")), "/K5", "/RUN", "/EC", "/PD"})
+        Run({Win(Path.Combine(root, "src")), Win(Path.Combine(root, "dst")), "/K5", "/PURGE", "/RUN", "/EC", "/PD"})
 
-        Dim fallback = New FileInfo(Path.Combine(root, "dst", "big.bin.1.95KB"))
+        Dim fallback = New FileInfo(Path.Combine(root, "dst", "big (1.95KB).bin"))
         Assert.Equal(0, fallback.Length)
         Assert.Equal(New Date(2021, 5, 6, 7, 8, 9), fallback.LastWriteTime)
         Assert.Equal("x", File.ReadAllText(Path.Combine(root, "dst", "s.txt")))
