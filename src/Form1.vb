@@ -655,6 +655,9 @@ Public Class Form1
 
 #Region "実行"
 	Public Sub 単独実行()
+		' While a copy runs no second one starts: a set launched with /RUN runs its first copy with the
+		' 複写実行 button still shown.
+		If 実行中 Then Return
 		開始処理(True)
 		複写実行()
 	End Sub
@@ -768,7 +771,8 @@ Public Class Form1
 
 #Region "メニュー"
 	Private Sub ContextMenuStrip1_Opening(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip1.Opening
-
+		' While a copy or a series runs, the 複写実行 button is hidden, and so is its menu item greyed.
+		ToolStripMenuItem複写実行.Enabled = Button複写実行.Visible
 	End Sub
 
 	Private Sub ToolStripMenuItem設定リスト_Click(sender As Object, e As EventArgs)

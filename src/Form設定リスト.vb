@@ -150,6 +150,12 @@ Public Class Form設定リスト
 
     Private Sub 連続実行()
         Form1.開始処理(False)
+        ' A copy that is still running, such as the first setting of a set launched with /RUN, ends
+        ' before the series starts.
+        Do While 実行中
+            Application.DoEvents()
+            Threading.Thread.Sleep(500)
+        Loop
         With ListBox1
             For Each i In 連続実行設定名
                 .SelectedItem = i

@@ -97,6 +97,9 @@ Public Class Form連続処理
     Private Sub CheckedListBox1_SelectedIndexChanged(sender As Object, e As EventArgs) _
             Handles CheckedListBox1.SelectedIndexChanged
 
+        ' While a copy runs (a set launched with /RUN opens this dialog during its first copy), its
+        ' setting stays loaded, as in the settings list.
+        If 実行中 Then Exit Sub
         Dim s1 = CStr(CheckedListBox1.SelectedItem)
         Form1.設定変更(s1)
 

@@ -36,6 +36,33 @@ Public Class CopyJobTests
     End Sub
 
     <Fact>
+    Public Sub NoSecondCopyStartsWhileACopyRuns()
+        Put(Path.Combine(src, "a.txt"), "a")
+        Using main As New Form1, release As New Threading.ManualResetEvent(False)
+            main.Show()
+            PlainJob()
+            ' Each run stays busy until released.
+            AddHandler main.BackgroundWorker1.DoWork, Sub() release.WaitOne()
+            ' A set launched with /RUN starts its first copy so, with the button still shown.
+            main.複写実行()
+            main.Button複写実行.PerformClick()
+            release.Set()
+            WaitForTheRun()
+            release.Reset()
+            main.単独実行()
+            main.メニュー()
+            Assert.False(main.ToolStripMenuItem複写実行.Enabled)
+            main.ContextMenuStrip1.Close()
+            release.Set()
+            WaitForTheRun()
+            main.メニュー()
+            Assert.True(main.ToolStripMenuItem複写実行.Enabled)
+            main.ContextMenuStrip1.Close()
+        End Using
+        Assert.Equal("a", File.ReadAllText(Path.Combine(dst, "a.txt")))
+    End Sub
+
+    <Fact>
     Public Sub UpdateThatCannotCopyKeepsTheOldTarget()
         Dim source = Put(Path.Combine(src, "f.txt"), "new")
         File.SetLastWriteTime(Put(Path.Combine(dst, "f.txt"), "old"), New Date(2020, 1, 1))

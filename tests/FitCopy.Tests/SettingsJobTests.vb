@@ -191,6 +191,37 @@ Public Class SettingsJobTests
     End Sub
 
     <Fact>
+    Public Sub SeriesStartedWhileACopyRunsWaitsForIt()
+        Dim root = NewFolder()
+        G_終了動作種別 = ""
+        設定2.load(TwoCopyingSettings(root))
+        ' A copy runs, as a set launched with /RUN starts its first one, until the timer releases it.
+        Dim worker = FitCopy.My.MyProject.Forms.Form1.BackgroundWorker1
+        Dim release As New Threading.ManualResetEvent(False)
+        Dim hold As ComponentModel.DoWorkEventHandler = Sub() release.WaitOne()
+        AddHandler worker.DoWork, hold
+        Try
+            Using list As New Form設定リスト, releasing As New Timer With {.Interval = 1000}
+                AddHandler releasing.Tick, Sub() release.Set()
+                FitCopy.My.MyProject.Forms.Form1.複写実行()
+                ' Picking another name in the series dialog meanwhile leaves the running copy's setting.
+                Using series As New Form連続処理 With {.連続実行設定名 = New List(Of String)}
+                    series.Show()
+                    series.CheckedListBox1.SelectedItem = "A"
+                End Using
+                Assert.Equal(Win(Path.Combine(root, "dstB")), G_先フォルダ)
+                releasing.Start()
+                list.Show()
+                RunSeries(list, "A", "B")
+            End Using
+        Finally
+            RemoveHandler worker.DoWork, hold
+        End Try
+        Assert.Equal("A", File.ReadAllText(Path.Combine(root, "dstA", "A.txt")))
+        Assert.Equal("B", File.ReadAllText(Path.Combine(root, "dstB", "B.txt")))
+    End Sub
+
+    <Fact>
     Public Sub ClosingTheSeriesDialogAfterAnEarlierSeriesRunsNothing()
         Dim root = NewFolder()
         G_終了動作種別 = "" : G_設定名 = "B"
