@@ -65,7 +65,7 @@ Public Class Form設定置換
     End Function
 
     Private Sub TextBox検索文字列_TextChanged(sender As Object, e As EventArgs) Handles TextBox検索文字列.TextChanged
-        If Me.TextBox置換文字列.Text <> "" Then 全読み込み()
+        全読み込み()
     End Sub
 
     Private Sub TextBox置換文字列_TextChanged(sender As Object, e As EventArgs) Handles TextBox置換文字列.TextChanged

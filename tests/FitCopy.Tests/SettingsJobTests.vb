@@ -96,11 +96,14 @@ Public Class SettingsJobTests
         Using form As New Form設定置換
             form.Show()
             form.ComboBox置換対象.SelectedIndex = 0
+            Dim rows = Function() form.DataGridView1.Rows.Cast(Of DataGridViewRow)().
+                Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) c.Value))).ToArray()
+            ' An empty replacement deletes the text searched for.
+            form.TextBox検索文字列.Text = "\data"
+            Assert.Equal("three \Data\data ➡ \data", rows().Last())
             form.TextBox置換文字列.Text = "X"
             form.TextBox検索文字列.Text = "DATA"
-            Dim rows = form.DataGridView1.Rows.Cast(Of DataGridViewRow)().
-                Select(Function(r) String.Join(" ", r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) c.Value))).ToArray()
-            Assert.Equal({"one \src\one   \src\one", "two \src\two   \src\two", "three \Data\data ➡ \X\data"}, rows)
+            Assert.Equal({"one \src\one   \src\one", "two \src\two   \src\two", "three \Data\data ➡ \X\data"}, rows())
             form.Button置換実行.PerformClick()
         End Using
         設定2.G取得("three")
