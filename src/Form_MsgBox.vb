@@ -62,10 +62,10 @@ Public Class Form_MsgBox
     End Sub
 
     Private Sub ButtonOK_MouseEnter(sender As Object, e As EventArgs) Handles ButtonOK.MouseEnter
-        Me.ButtonCancel.ForeColor = Color.Black
+        Me.ButtonOK.ForeColor = Color.Black
     End Sub
 
     Private Sub ButtonOK_MouseLeave(sender As Object, e As EventArgs) Handles ButtonOK.MouseLeave
-        Me.ButtonCancel.ForeColor = Color.Gray
+        Me.ButtonOK.ForeColor = Color.Gray
     End Sub
 End Class

@@ -63,6 +63,7 @@ Public Class Form設定集合の選択
         If f.ShowDialog() = DialogResult.OK Then
             設定集合のリスト()
         End If
+        f.Dispose()
     End Sub
 
     Private Sub ToolStripMenuItem_削除_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem_削除.Click
@@ -75,7 +76,8 @@ Public Class Form設定集合の選択
                 設定集合のリスト()
 
             Catch ex As Exception
-
+                設定集合のリスト()
+                BeepMsg(ex.Message, "削除エラー")
             End Try
 
         End If

@@ -130,7 +130,7 @@ Public Class Form連続処理
         form.設定集合の場合 = True
         form.パラメータ = シュートカットパラメータ作成()
         form.ShowDialog()
-
+        form.Dispose()
     End Sub
 
     Private Function シュートカットパラメータ作成() As String
