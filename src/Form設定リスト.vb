@@ -22,7 +22,9 @@ Public Class Form設定リスト
                 Application.DoEvents()
                 Threading.Thread.Sleep(100)
                 If G_即実行指令 Then
-                    Form1.複写実行()
+                    ' A single name is a run of its own and ends with the end action; with more names
+                    ' the series ends with it.
+                    If 連続実行設定名.Count = 1 Then Form1.単独実行() Else Form1.複写実行()
                 End If
             End If
             If 連続実行設定名.Count >= 2 Then

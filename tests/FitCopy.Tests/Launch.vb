@@ -38,8 +38,9 @@ Friend Module Launch
 
     ''' <summary>
     ''' Runs FitCopy with the arguments and returns what it wrote on standard error. With stopWhen, the
-    ''' program is stopped once that holds (a settings-set launch does not end by itself); otherwise it
-    ''' must exit by itself with code 0. With dataHome, its saved settings (user.config) are kept there.
+    ''' program is stopped once that holds (a settings-set launch of more than one name, or without /RUN,
+    ''' does not end by itself); otherwise it must exit by itself with code 0. With dataHome, its saved
+    ''' settings (user.config) are kept there.
     ''' </summary>
     Friend Function Run(args As String(), Optional stopWhen As Func(Of Boolean) = Nothing, Optional dataHome As String = Nothing) As String
         Dim quoted = String.Join(" ", args.Select(Function(a) "'" & a & "'"))

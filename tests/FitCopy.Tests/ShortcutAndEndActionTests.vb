@@ -66,7 +66,7 @@ Public Class ShortcutAndEndActionTests
         Dim sets As New C_設定2
         G_元フォルダ = Win(Path.Combine(root, "src")) : G_先フォルダ = Win(Path.Combine(root, "dst"))
         G_削除指示 = False : G_適用COPYする = False : G_短切COPYする = False : G_空虚COPYする = False
-        G_選抜する = False : G_除外する = False
+        G_選抜する = False : G_除外する = False : G_進行状況ダイアログを表示しない = True
         sets.登録("A") : sets.登録("B") : sets.登録("C")
         sets.Write(setFile)
         設定2.load(Win(setFile))
@@ -83,6 +83,10 @@ Public Class ShortcutAndEndActionTests
         Dim exe = QstrQ(Application.ExecutablePath) & " "
         Assert.Equal(exe & """" & Win(setFile) & """ ""A|C"" /PD /RUN /EC" & vbCrLf, bat)
         Run(SplitArgs(bat.Substring(exe.Length)), stopWhen:=LogWritten(G_元フォルダ, G_先フォルダ))
+        Assert.True(File.Exists(Path.Combine(root, "dst", "a.txt")))
+        ' With one name the run ends with the end action: /EC closes FitCopy.
+        File.Delete(Path.Combine(root, "dst", "a.txt"))
+        Run(SplitArgs(bat.Substring(exe.Length).Replace("A|C", "A")))
         Assert.True(File.Exists(Path.Combine(root, "dst", "a.txt")))
     End Sub
 
