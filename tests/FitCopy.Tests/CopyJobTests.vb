@@ -29,12 +29,6 @@ Public Class CopyJobTests
         G_選抜する = False : G_除外する = False
     End Sub
 
-    Private Shared Sub WaitForTheRun()
-        Do While 実行中
-            Application.DoEvents()
-        Loop
-    End Sub
-
     <Fact>
     Public Sub NoSecondCopyStartsWhileACopyRuns()
         Put(Path.Combine(src, "a.txt"), "a")

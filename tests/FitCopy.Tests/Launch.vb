@@ -105,6 +105,13 @@ Friend Module Launch
         Return t.GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Static).Invoke(Nothing, args)
     End Function
 
+    ''' <summary>Waits, pumping messages, until a run in this process has ended.</summary>
+    Friend Sub WaitForTheRun()
+        Do While 実行中
+            Application.DoEvents()
+        Loop
+    End Sub
+
     ''' <summary>Closes the message boxes that the code shows (Process.Start fails here) while it waits.</summary>
     Friend Function CloseMessageBoxes() As Timer
         Dim closer As New Timer With {.Interval = 200}

@@ -181,9 +181,7 @@ Public Class SettingsJobTests
                 list.Show()
                 RunSeries(list, "A", "B")
                 ' Any run that the series started has ended before the files are read.
-                Do While 実行中
-                    Application.DoEvents()
-                Loop
+                WaitForTheRun()
             End Using
         Finally
             RemoveHandler worker.RunWorkerCompleted, abort
