@@ -40,7 +40,7 @@ Public Class Form1
 		' An empty path means no set was loaded from the command line. The default set is loaded
 		' only if its file exists.
 		If 設定2.設定filePath = "" Then
-			Dim w = Path.Combine(設定フォルダpath(), My.Settings.既定設定集合名 & ".fitcopy")
+			Dim w = Path.Combine(設定フォルダpath(), My.Settings.既定設定集合名 & C_設定集合の拡張子)
 			If File.Exists(w) Then
 				設定2.load(w)
 			End If
@@ -98,7 +98,7 @@ Public Class Form1
 		Dim firstPath As String = My.Application.CommandLineArgs(0)
 		' The first argument chooses the launch mode. An extension of ".fitcopy" in any letter
 		' case means a settings set.
-		If Path.GetExtension(firstPath).ToLower = ".fitcopy" Then
+		If Path.GetExtension(firstPath).ToLower = C_設定集合の拡張子 Then
 			Call 設定集合の指定による起動時()
 		Else
 			Call 個別パラメータ指定による起動時()
@@ -295,13 +295,13 @@ Public Class Form1
 	Private Sub 終了時表記()
 		Dim ss = ""
 		Select Case G_終了動作種別
-			Case "C"
+			Case C_終了動作_閉じる
 				ss = "閉じる"
-			Case "S"
+			Case C_終了動作_スタンバイ
 				ss = "スタンバイ"
-			Case "Z"
+			Case C_終了動作_休止
 				ss = "休止"
-			Case "D"
+			Case C_終了動作_シャットダウン
 				ss = "シャットダウン"
 			Case Else
 				Me.Text = My.Application.Info.Description
@@ -684,15 +684,15 @@ Public Class Form1
 
 	Private Sub 終了動作()
 		Select Case G_終了動作種別
-			Case "C"
+			Case C_終了動作_閉じる
 				Me.Close()
-			Case "S"
+			Case C_終了動作_スタンバイ
 				スタンバイする()
-			Case "Z"
+			Case C_終了動作_休止
 				休止状態にする()
 			' Close runs first so that FormClosed saves the window size and the settings set
 			' before the machine shuts down.
-			Case "D"
+			Case C_終了動作_シャットダウン
 				Me.Close()
 				シャットダウンする()
 			Case Else
@@ -754,13 +754,13 @@ Public Class Form1
 		' shows the current file, 2 sets the bar value (Maximum is 100000), and 3 sets the bar
 		' colour and resets it to 0.
 		Select Case e.ProgressPercentage
-			Case 0
+			Case BGN_MsgOut
 				TextBox_Log.AppendText(e.UserState & vbCrLf)
-			Case 1
+			Case BGN_処理内容表示
 				TextBox_実行中file.Text = e.UserState
-			Case 2
+			Case BGN_プログレスバー設定
 				ProgressBar1.Value = e.UserState
-			Case 3
+			Case BGN_プログレスバー初期化
 				With ProgressBar1
 					.ForeColor = e.UserState
 					.Value = 0

@@ -3,10 +3,10 @@ Public Class Form終了時
         Formをマウス位置に配置(Me, RadioButtonそのまま)
         ' Any value other than C, S, Z or D, including "", shows そのまま.
         Select Case G_終了動作種別
-            Case "C" : RadioButton閉じる.Checked = True
-            Case "S" : RadioButtonスタンバイ.Checked = True
-            Case "Z" : RadioButton休止状態.Checked = True
-            Case "D" : RadioButtonシャットダウン.Checked = True
+            Case C_終了動作_閉じる : RadioButton閉じる.Checked = True
+            Case C_終了動作_スタンバイ : RadioButtonスタンバイ.Checked = True
+            Case C_終了動作_休止 : RadioButton休止状態.Checked = True
+            Case C_終了動作_シャットダウン : RadioButtonシャットダウン.Checked = True
             Case Else : RadioButtonそのまま.Checked = True
         End Select
     End Sub
@@ -22,19 +22,19 @@ Public Class Form終了時
     End Sub
 
     Private Sub RadioButton閉じる_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton閉じる.CheckedChanged
-        If RadioButton閉じる.Checked Then Set動作種別("C")
+        If RadioButton閉じる.Checked Then Set動作種別(C_終了動作_閉じる)
     End Sub
 
     Private Sub RadioButtonスタンバイ_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButtonスタンバイ.CheckedChanged
-        If RadioButtonスタンバイ.Checked Then Set動作種別("S")
+        If RadioButtonスタンバイ.Checked Then Set動作種別(C_終了動作_スタンバイ)
     End Sub
 
     Private Sub RadioButton休止状態_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton休止状態.CheckedChanged
-        If RadioButton休止状態.Checked Then Set動作種別("Z")
+        If RadioButton休止状態.Checked Then Set動作種別(C_終了動作_休止)
     End Sub
 
     Private Sub RadioButtonシャットダウン_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButtonシャットダウン.CheckedChanged
-        If RadioButtonシャットダウン.Checked Then Set動作種別("D")
+        If RadioButtonシャットダウン.Checked Then Set動作種別(C_終了動作_シャットダウン)
     End Sub
     ''' <summary>
     ''' Also runs from Load for a stored choice, moving focus and cursor to OK.

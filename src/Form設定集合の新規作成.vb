@@ -41,7 +41,7 @@ Public Class Form設定集合の新規作成
     End Sub
 
     Private Function GetFilePath(名 As String) As String
-        Return System.IO.Path.Combine(設定フォルダpath(), 名 & ".fitcopy")
+        Return System.IO.Path.Combine(設定フォルダpath(), 名 & C_設定集合の拡張子)
     End Function
 
     Private Sub 警告msg()

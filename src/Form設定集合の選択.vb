@@ -25,7 +25,7 @@ Public Class Form設定集合の選択
             .Items.Clear()
             ' Items hold file names without the ".fitcopy" extension; GetPath rebuilds each file
             ' path from the item text.
-            Dim files As String() = Directory.GetFiles(設定フォルダpath(), "*.fitcopy")
+            Dim files As String() = Directory.GetFiles(設定フォルダpath(), "*" & C_設定集合の拡張子)
             For Each f As String In files
                 .Items.Add(Path.GetFileNameWithoutExtension(f))
             Next
@@ -55,7 +55,7 @@ Public Class Form設定集合の選択
         Return GetPath(Me.ListBox1.SelectedItem)
     End Function
     Private Function GetPath(名 As String) As String
-        Return Path.Combine(設定フォルダpath(), 名 & ".fitcopy")
+        Return Path.Combine(設定フォルダpath(), 名 & C_設定集合の拡張子)
     End Function
 
     Private Sub ToolStripMenuItem_追加_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem_追加.Click

@@ -306,11 +306,11 @@ Public Class Form詳細設定
         Dim color As Color
         ' Any code not listed, including an empty string, shows black.
         Select Case G_終了動作種別
-            Case "C"
+            Case C_終了動作_閉じる
                 color = Color.Green
-            Case "S", "Z"
+            Case C_終了動作_スタンバイ, C_終了動作_休止
                 color = Color.Blue
-            Case "D"
+            Case C_終了動作_シャットダウン
                 color = Color.Red
             Case Else
                 color = Color.Black

@@ -58,19 +58,19 @@ Module Module1
 
             Dim 検査文字該当 As Boolean = False
             Select Case Module1.除外指定.位置
-                Case 0
+                Case N除外位置.先頭
                     '先頭一致
                     If Mid(ファイル名, 1, Me.検査文字.Length) = 検査文字 Then 検査文字該当 = True
-                Case 1
+                Case N除外位置.末尾
                     '末尾一致
                     If Right(ファイル名, 検査文字.Length) = 検査文字 Then 検査文字該当 = True
             End Select
             ' 該当 0 returns True when the name has the check text at the chosen end. 該当 1 returns
             ' True when it does not.
             Select Case Me.該当
-                Case 0  'である
+                Case N除外該当.である
                     Return 検査文字該当
-                Case 1
+                Case N除外該当.でない
                     Return Not 検査文字該当
             End Select
             Return False

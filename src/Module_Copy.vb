@@ -12,7 +12,7 @@ Module Module_Copy
     Private 先相対管理 As New 転送先の相対フォルダ管理
     Private 元相対管理 As New 転送先の相対フォルダ管理
 
-    Public Const BGN_MsgOUt As Integer = 0
+    Public Const BGN_MsgOut As Integer = 0
     Public Const BGN_処理内容表示 As Integer = 1
     Public Const BGN_プログレスバー設定 As Integer = 2
     Public Const BGN_プログレスバー初期化 As Integer = 3
@@ -656,7 +656,7 @@ Module Module_Copy
     End Sub
 
     Public Sub MsgOut(msg As String)
-        ReportProgresss(BGN_MsgOUt, msg)
+        ReportProgresss(BGN_MsgOut, msg)
     End Sub
     Private Sub 処理内容表示(msg As String)
         ReportProgresss(BGN_処理内容表示, msg)
