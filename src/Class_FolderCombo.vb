@@ -37,7 +37,6 @@ Public Class Class_FolderCombo
             ' Index 0 is the current folder (or the blank entry in the drive list), so picking it
             ' leaves the cursor alone.
             Case Is > 0
-                Dim 選択項目 As String = FolderComboBox.SelectedItem
                 ' Aims at the drop-down arrow: with height 24 and width 200, the point is (188,
                 ' 12).
                 Dim y As Integer = FolderComboBox.Height * 0.5

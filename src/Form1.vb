@@ -67,9 +67,6 @@ Public Class Form1
 			End If
 			My.Application.DoEvents()
 		End If
-
-		If My.Settings.詳細設定表示 Then
-		End If
 	End Sub
 
 	Private Sub Form1_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
@@ -182,9 +179,7 @@ Public Class Form1
 		If G_除外する Then
 			ret &= " /X" & 除外指定.To指定文字列()
 		End If
-		Dim src = G_元フォルダ
-		Dim dst = G_先フォルダ
-		Return QstrQ(src) & " " & QstrQ(dst) & ret
+		Return QstrQ(G_元フォルダ) & " " & QstrQ(G_先フォルダ) & ret
 	End Function
 
 	''' <summary>
@@ -618,7 +613,6 @@ Public Class Form1
 	End Sub
 
 	Private Sub Button先フォルダ_Click(sender As Object, e As EventArgs) Handles Button先フォルダ.Click
-		Dim p = G_先フォルダ
 		OpenFolder(G_先フォルダ)
 	End Sub
 
@@ -715,8 +709,6 @@ Public Class Form1
 		If Form詳細設定isOpen Then
 			Form詳細設定.入力可能設定(enable)
 		End If
-		If Form設定リストisOpen Then
-		End If
 	End Sub
 
 	Public Sub 複写実行()
@@ -732,13 +724,8 @@ Public Class Form1
 	End Sub
 
 	Private Sub BackgroundWorker1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
-
-		' e.Result is read only when there is no error, since reading Result after a failed run
-		' throws.
 		If e.Error IsNot Nothing Then
 			MsgOut("エラーが発生した")
-		Else
-			Dim result As Integer = CInt(e.Result)
 		End If
 
 		' The log is written after errors and aborts as well as after normal runs.

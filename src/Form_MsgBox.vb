@@ -9,7 +9,7 @@ Public Class Form_MsgBox
             Case MessageBoxButtons.OKCancel
             Case MessageBoxButtons.OK
                 Me.ButtonCancel.Visible = False
-                Me.ButtonOK.Location = New Size(Me.Width * 0.5 - Me.ButtonOK.Width * 0.5, Me.ButtonOK.Location.Y)
+                Me.ButtonOK.Location = New Point(Me.Width * 0.5 - Me.ButtonOK.Width * 0.5, Me.ButtonOK.Location.Y)
 
             Case MessageBoxButtons.YesNo
                 Me.ButtonOK.Text = "Yes"
@@ -33,10 +33,8 @@ Public Class Form_MsgBox
             ' The trailing full-width space covers the full-width space prefixed to the text box,
             ' so the widest line still fits.
             Dim sz = TextRenderer.MeasureText(s & "　", fo)
-            Dim wk_w = sz.Width
-            Dim wk_h = sz.Height
-            h += wk_h
-            w = Math.Max(w, wk_w)
+            h += sz.Height
+            w = Math.Max(w, sz.Width)
         Next
         ' The 16 pixels is a margin. A negative result shrinks the form, e.g. two 20-pixel lines
         ' give 40 + 16 - 46 = 10 pixels taller.

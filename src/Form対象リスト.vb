@@ -113,7 +113,6 @@ Public Class Form対象リスト
         CheckAll(CheckBox全選択.Checked)
     End Sub
     Private Sub CheckAll(flg As Boolean)
-        Dim list As List(Of String) = 設定2.GetNames
         With CheckedListBox1
             For i As Integer = 0 To .Items.Count - 1
                 .SetItemChecked(i, flg)

@@ -60,8 +60,7 @@ Public Class Form設定置換
         If 検索文字列 = "" Then Return s
         ' Only the first match is replaced, ignoring case: searching "data" with "X" turns
         ' "D:\Data\data" into "D:\X\data".
-        Dim tmp As String = Replace(s, 検索文字列, 置換文字列, 1, 1, CompareMethod.Text)
-        Return tmp
+        Return Replace(s, 検索文字列, 置換文字列, 1, 1, CompareMethod.Text)
     End Function
 
     Private Sub TextBox検索文字列_TextChanged(sender As Object, e As EventArgs) Handles TextBox検索文字列.TextChanged

@@ -42,7 +42,7 @@ Public Class Form詳細設定
             CheckBox進行状況ダイアログを表示しない.Checked = G_進行状況ダイアログを表示しない
 
             CheckBox空虚COPYする.Checked = G_空虚COPYする
-            CheckBoxフォルダのみ.Checked = CBool(G_フォルダのみの空虚COPY)
+            CheckBoxフォルダのみ.Checked = G_フォルダのみの空虚COPY
 
             除外するvisible()
             選抜するvisible()

@@ -137,11 +137,8 @@ Public Class Form連続処理
 
         ' Quoted settings path, a space, then the "|"-joined names, always in quotes so that the
         ' command line does not read "|" as a pipe.
-        Dim s1 = QstrQ(設定2.設定filePath) & " " _
+        Return QstrQ(設定2.設定filePath) & " " _
                & """" & 連続実行設定名のパラメータ() & """"
-
-
-        Return s1
     End Function
 
     Private Function 連続実行設定名のパラメータ() As String

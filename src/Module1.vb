@@ -138,7 +138,7 @@ Module Module1
     Public G_短切COPYする As Boolean = False    'ad
     Public G_短切サイズ As String = "1M"
     Public G_空虚COPYする As Boolean = False    'ad
-    Public G_フォルダのみの空虚COPY = False    'ad
+    Public G_フォルダのみの空虚COPY As Boolean = False    'ad
 
 
 
@@ -541,7 +541,7 @@ Module Module1
     ''' </summary>
     Public Sub Formをマウス位置に配置(ByVal fm As Form, クライアント領域上端からのY As Int32)
         Dim form原点からのクライアント領域上端Y As Int32 = クライアント領域上端からのY - fm.PointToClient(fm.Location).Y
-        Formをマウス位置に配置(fm, New Size(CInt(fm.Size.Width * 0.5), form原点からのクライアント領域上端Y))
+        Formをマウス位置に配置(fm, New Point(CInt(fm.Size.Width * 0.5), form原点からのクライアント領域上端Y))
     End Sub
     ''' <summary>
     ''' c.Location is read as a point in fm's client area, so c is expected to sit directly on fm.
@@ -741,7 +741,6 @@ Module Module1
 
     Public Sub DragEnterSub(e As DragEventArgs)
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
-            Dim s As String = DragDropGetPath(e)
             e.Effect = DragDropEffects.Copy
         Else
             e.Effect = DragDropEffects.None

@@ -82,8 +82,7 @@ Module Module_Copy
                 ' the parent is opened for the user and the folder is not processed.
                 If 末尾空白チェック(path) Then
                     If フォルダ該当検査(path, 階層) Then
-                        Dim bPG As Integer = bp.Folder単位
-                        複写処理フォルダs(path, 階層 + 1, bPG)
+                        複写処理フォルダs(path, 階層 + 1, bp.Folder単位)
                     End If
                 Else
                     OpenFolder(元folder)
@@ -93,7 +92,7 @@ Module Module_Copy
             If G_空虚COPYする Then
                 ' In folder-only 空虚 mode, files are never handled; only the folder tree is
                 ' mirrored.
-                If CBool(G_フォルダのみの空虚COPY) Then Exit Sub
+                If G_フォルダのみの空虚COPY Then Exit Sub
             End If
             For i = 0 To file_list.Length - 1
                 If 中断指示 Then Exit Sub
@@ -418,8 +417,7 @@ Module Module_Copy
         For Each path As String In file_list
             If 中断指示 Then Exit Sub
             Dim fi As New System.IO.FileInfo(path)
-            Dim fsize As Long = fi.Length
-            If fsize = 0 Then ' 0バイトに限る
+            If fi.Length = 0 Then ' 0バイトに限る
                 ファイル削除(path, True)
             End If
         Next
@@ -445,8 +443,7 @@ Module Module_Copy
     Private Function 短切Fileは除外検査(path As String) As Boolean
         If G_短切COPYする Then
             Dim fi As New System.IO.FileInfo(path)
-            Dim fsize As Long = fi.Length
-            If fsize = 0 Then ' 0バイトなら対象外
+            If fi.Length = 0 Then ' 0バイトなら対象外
                 Return False
             End If
         End If
@@ -784,15 +781,12 @@ Module Module_Copy
             Dim folderList() As String = System.IO.Directory.GetDirectories(FolderPath)
             Dim fileList() As String = System.IO.Directory.GetFiles(FolderPath)
             Dim bp As New プログレスバー処理(bar刻み枠, folderList.Length, fileList.Length)
-            Dim siteroem As Integer = fileList.Length - 1
-            Dim folem As String
             For i = 0 To folderList.Length - 1
                 If 中断指示 Then Exit Sub
-                folem = folderList(i)
-                FolderRtn1(folem, bp.Folder単位)
+                FolderRtn1(folderList(i), bp.Folder単位)
                 bp.NextFolder()
             Next
-            For i = 0 To siteroem
+            For i = 0 To fileList.Length - 1
                 If 中断指示 Then Exit Sub
                 Dim path As String = fileList(i)
                 Dim RPath As String = Microsoft.VisualBasic.Mid(path, SpathPoint)

@@ -31,7 +31,7 @@ Public Class SettingsFileTests
                      {G_元フォルダ, G_先フォルダ, G_適用サイズ, G_短切サイズ, G_対象指定文字列, 除外指定.To指定文字列()})
         Assert.Equal({True, False, True, False, True, True, True, True},
                      {G_削除指示, G_ごみ箱に削除したファイルを残さない, G_適用COPYする, G_短切COPYする,
-                      G_空虚COPYする, CBool(G_フォルダのみの空虚COPY), G_選抜する, G_除外する})
+                      G_空虚COPYする, G_フォルダのみの空虚COPY, G_選抜する, G_除外する})
         Assert.Equal(1, TextRead(file).Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries).Length)
         Assert.Equal(14, Split(TextRead(file).TrimEnd(), vbTab).Length - 1)
     End Sub
