@@ -20,7 +20,7 @@ Public Class Form_MsgBox
         Me.Text = title
         Me.TextboxMsg.Text = "　" & msg
     End Sub
-    Private Sub FormMsgBox_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Form_MsgBox_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.width計算(Mid(Me.TextboxMsg.Text, 2))
         Formをマウス位置に配置(Me, Me.ButtonOK)
     End Sub

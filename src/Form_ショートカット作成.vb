@@ -5,7 +5,7 @@ Public Class Form_ショートカット作成
     Public パラメータ As String
     Public 設定集合の場合 As Boolean = False
 
-    Private Sub Form_bat作成_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Form_ショートカット作成_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Set before the Try, so the end-action list keeps this default even if the folder setup
         ' below throws.
         ComboBox終了時.SelectedIndex = 1

@@ -7,7 +7,7 @@ Public Class Form複写先入力支援
     ''' </summary>
     Public 元フォルダ As String
 
-    Private Sub Form転送先入力支援_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form複写先入力支援_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         FC基本先 = New Class_FolderCombo(ComboBox_バックアップ基本フォルダ, Me.先_親フォルダへButton, CheckBox先, Buttonバックアップ先)
         Formをマウス位置に配置(Me, ButtonOK)
         サブフォルダ設定()

@@ -123,7 +123,7 @@ Public Class Form設定リスト
         Form1.設定変更(ListBox1.Text)
     End Sub
 
-    Private Sub 設定集合_新規作成SToolStripMenuItemSToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem設定集合_新規作成_Click(sender As Object, e As EventArgs)
         Dim f As New Form設定集合の新規作成()
         If f.ShowDialog = DialogResult.OK Then
             設定集合_呼び出し()

@@ -1,7 +1,7 @@
 Public Class Form設定登録
     Public 複写モード As Boolean = False
     Public RenameMode As Boolean = False
-    Private Sub Form設定追加_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Form設定登録_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If RenameMode Then
             Text = "設定名変更"
             ComboBox設定名.Text = G_設定名
@@ -33,10 +33,10 @@ Public Class Form設定登録
         End With
     End Sub
 
-    Private Sub ButtonOK_MouseEnter(sender As Object, e As EventArgs) Handles Button登録.MouseEnter
+    Private Sub Button登録_MouseEnter(sender As Object, e As EventArgs) Handles Button登録.MouseEnter
     End Sub
 
-    Private Sub ButtonOK_Click(sender As Object, e As EventArgs) Handles Button登録.Click
+    Private Sub Button登録_Click(sender As Object, e As EventArgs) Handles Button登録.Click
         ' The old name is deleted before the new one is registered.
         If RenameMode Then
             設定2.削除(G_設定名)

@@ -25,7 +25,7 @@ Public Class Form設定集合の新規作成
         ProcessStart(設定フォルダpath())
     End Sub
 
-    Private Sub Button登録_Click(sender As Object, e As EventArgs) Handles Button作成.Click
+    Private Sub Button作成_Click(sender As Object, e As EventArgs) Handles Button作成.Click
         ' Text, not the selection, is used, so typed names work too.
         Dim path = GetFilePath(禁止文字を全角化(ComboBox設定集合名.Text))
         If File.Exists(path) Then

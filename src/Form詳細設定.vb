@@ -122,7 +122,7 @@ Public Class Form詳細設定
 
     End Sub
 
-    Private Sub ComboBox適用限度_TextChanged(sender As Object, e As EventArgs) Handles ComboBox適用サイズ.TextChanged
+    Private Sub ComboBox適用サイズ_TextChanged(sender As Object, e As EventArgs) Handles ComboBox適用サイズ.TextChanged
         ' The designer's text (10M) is set while the form is built, before Load shows the setting's
         ' own size; only text changed once the form is shown is stored.
         If 表示済み Then G_適用サイズ = ComboBox適用サイズ.Text
@@ -150,7 +150,7 @@ Public Class Form詳細設定
 
     End Sub
 
-    Private Sub CheckBox適用コピー_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox適用COPY.CheckedChanged
+    Private Sub CheckBox適用COPY_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox適用COPY.CheckedChanged
 
         G_適用COPYする = CheckBox適用COPY.Checked
 
@@ -175,7 +175,7 @@ Public Class Form詳細設定
         Call Help("")
     End Sub
 
-    Private Sub CheckBox短切COPY_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox短絡COPY.CheckedChanged
+    Private Sub CheckBox短絡COPY_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox短絡COPY.CheckedChanged
 
         G_短切COPYする = CheckBox短絡COPY.Checked
 

@@ -4,7 +4,7 @@ Public Class Form連続処理
 
     Public 連続実行設定名 As List(Of String)
 
-    Private Sub Form連続処理B_Load(sender As Object, e As EventArgs) _
+    Private Sub Form連続処理_Load(sender As Object, e As EventArgs) _
                  Handles MyBase.Load
 
         ''設定一覧リストの作成　起動時実行が指定されているものはCheckを入れる
@@ -122,18 +122,18 @@ Public Class Form連続処理
         ショートカットの作成()
     End Sub
     Private Sub ショートカットの作成()
-        シュートカットパラメータ作成()
+        ショートカットパラメータ作成()
 
         Dim form = New Form_ショートカット作成()
         新Formを下に配置(Me, form)
         Me.AddOwnedForm(form)
         form.設定集合の場合 = True
-        form.パラメータ = シュートカットパラメータ作成()
+        form.パラメータ = ショートカットパラメータ作成()
         form.ShowDialog()
         form.Dispose()
     End Sub
 
-    Private Function シュートカットパラメータ作成() As String
+    Private Function ショートカットパラメータ作成() As String
 
         ' Quoted settings path, a space, then the "|"-joined names, always in quotes so that the
         ' command line does not read "|" as a pipe.

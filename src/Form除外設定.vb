@@ -34,7 +34,7 @@ Public Class Form除外設定
         除外指定.検査文字 = Me.ComboBox除外文字.Text
     End Sub
 
-    Private Sub NumericUpDown1_ValueChanged(sender As Object, e As EventArgs) Handles NUD階層.ValueChanged
+    Private Sub NUD階層_ValueChanged(sender As Object, e As EventArgs) Handles NUD階層.ValueChanged
         表示反映()
     End Sub
 

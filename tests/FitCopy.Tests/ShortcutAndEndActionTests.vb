@@ -74,7 +74,7 @@ Public Class ShortcutAndEndActionTests
         series.Show()
         series.CheckedListBox1.SetItemChecked(0, True)
         series.CheckedListBox1.SetItemChecked(2, True)
-        Dim parameters = CStr(GetType(Form連続処理).GetMethod("シュートカットパラメータ作成",
+        Dim parameters = CStr(GetType(Form連続処理).GetMethod("ショートカットパラメータ作成",
             Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(series, Nothing))
         series.Close()
 
