@@ -8,13 +8,13 @@ Public Class Class_FolderCombo
     Dim FolderComboBox As ComboBox
     Dim 親button As Button
     Dim 参照button As Button
-    Dim ボリュム名表現 As CheckBox
+    Dim ボリューム名表現 As CheckBox
     Dim フォルダリンクbutton As Button
 
     ''' <summary>
     ''' 初期設定
     ''' </summary>
-    Public Sub New(ByRef cb As ComboBox, ByRef 親b As Button, ceckBox As CheckBox, フb As Button)
+    Public Sub New(ByRef cb As ComboBox, ByRef 親b As Button, checkBox As CheckBox, フb As Button)
         親b.BringToFront()
         FolderComboBox = cb
         親button = 親b
@@ -23,7 +23,7 @@ Public Class Class_FolderCombo
         親b.Left = cb.Left + cb.Width
         親b.Top = cb.Top + 1
         親b.Height = cb.Height - 2
-        ボリュム名表現 = ceckBox
+        ボリューム名表現 = checkBox
     End Sub
 
     ''' <summary>
@@ -78,7 +78,7 @@ Public Class Class_FolderCombo
     Public Function getPath() As String
         Dim folderName As String = FolderComboBox.Text
         ' Volume-label text must be turned back into a normal path before any file system call.
-        If ボリュム名表現.Checked Then folderName = ボリューム名形式pathを通常pathに(folderName)
+        If ボリューム名表現.Checked Then folderName = ボリューム名形式pathを通常pathに(folderName)
         Return folderName
     End Function
     ''' <summary>
@@ -128,14 +128,14 @@ Public Class Class_FolderCombo
                         .Items.Clear()
 
                         ' Converted only after GetDirectories, which needs the normal form.
-                        If ボリュム名表現.Checked = True Then path = パス名をボリューム名形式に(path)
+                        If ボリューム名表現.Checked = True Then path = パス名をボリューム名形式に(path)
                         ' 親のParent
                         .Items.Add(path)
                         ' 下層のfolder
                         For Each f In SubDirs
                             ' If this throws, listing stops with the entries added so far.
                             If IsOkAttri(f) Then
-                                If ボリュム名表現.Checked = True Then f = パス名をボリューム名形式に(f)
+                                If ボリューム名表現.Checked = True Then f = パス名をボリューム名形式に(f)
                                 .Items.Add(f)
                             End If
                         Next
@@ -153,7 +153,7 @@ Public Class Class_FolderCombo
     ''' </summary>
     Public Sub Folder設定(folder As String)
         ' ボリューム名に変換
-        If ボリュム名表現.Checked Then
+        If ボリューム名表現.Checked Then
             folder = パス名をボリューム名形式に(folder)
         End If
         FolderComboBox.Text = folder
@@ -184,7 +184,7 @@ Public Class Class_FolderCombo
                     If IO.Directory.Exists(f) Then
                         Dim d As New IO.DriveInfo(f)
                         Dim label As String
-                        If ボリュム名表現.Checked = True Then
+                        If ボリューム名表現.Checked = True Then
                             ' Gives entries like "[DATA]:\".
                             label = "[" & d.VolumeLabel & "]"
                         Else
@@ -209,7 +209,7 @@ Public Class Class_FolderCombo
     ''' どらいぶめいひょうじへ変換
     ''' </summary>
     Private Function dpath(path As String) As String
-        If ボリュム名表現.Checked Then
+        If ボリューム名表現.Checked Then
             Return パス名をボリューム名形式に(path)
         Else
             Return path
@@ -238,8 +238,8 @@ Public Class Class_FolderCombo
         Dim path As String
         path = FolderComboBox.Text
         ' Ignores Checked changes made while the checkbox lacks focus.
-        If ボリュム名表現.Focused = False Then Exit Sub
-        If ボリュム名表現.Checked = True Then
+        If ボリューム名表現.Focused = False Then Exit Sub
+        If ボリューム名表現.Checked = True Then
             If 通常形式pathである(path) Then
                 path = パス名をボリューム名形式に(path)
                 If path <> "" Then
@@ -247,7 +247,7 @@ Public Class Class_FolderCombo
                     Exit Sub
                 End If
             End If
-            ボリュム名表現.Checked = False
+            ボリューム名表現.Checked = False
         Else
             path = ボリューム名形式pathを通常pathに(path)
             ' An empty result leaves the text unchanged.

@@ -245,8 +245,8 @@ Public Class Form1
 	Private Sub 設定変更反映()
 		TextBox_設定名.Text = G_設定名
 
-		ChekBox反映(G_元フォルダ, CheckBox元)
-		ChekBox反映(G_先フォルダ, CheckBox先)
+		CheckBox反映(G_元フォルダ, CheckBox元)
+		CheckBox反映(G_先フォルダ, CheckBox先)
 
 		ComboBox_元フォルダ.Text = G_元フォルダ
 		ComboBox_先フォルダ.Text = G_先フォルダ
@@ -260,7 +260,7 @@ Public Class Form1
 		Call Button設定保存Visible()
 	End Sub
 
-	Private Sub ChekBox反映(path As String, cbox As CheckBox)
+	Private Sub CheckBox反映(path As String, cbox As CheckBox)
 		' Checked only for a non-empty path that is not in 通常形式. An empty path leaves the box
 		' unchecked.
 		If 通常形式pathである(path) OrElse path = "" Then
@@ -311,7 +311,7 @@ Public Class Form1
 		Formをマウス位置に配置(form, form.Button登録)
 		form.複写モード = False
 		form.ShowDialog()
-		Form設定リストreflesh()
+		Form設定リストrefresh()
 	End Sub
 #End Region
 
@@ -362,7 +362,7 @@ Public Class Form1
 		End If
 	End Sub
 
-	Public Sub Form設定リストreflesh()
+	Public Sub Form設定リストrefresh()
 		If Form設定リストisOpen Then
 			Form設定リスト.listup()
 		End If
@@ -370,7 +370,7 @@ Public Class Form1
 #End Region
 
 #Region "Log"
-	Public Sub LogOUt()
+	Public Sub LogOut()
 		Try
 			Dim w = GetLogPath
 			TextWrite(w, TextBox_Log.Text)
@@ -729,7 +729,7 @@ Public Class Form1
 		End If
 
 		' The log is written after errors and aborts as well as after normal runs.
-		LogOUt()
+		LogOut()
 		実行中 = False
 		If 単独設定実行 Then
 			Call Me.終了処理()

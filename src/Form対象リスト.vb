@@ -39,18 +39,18 @@ Public Class Form対象リスト
 
         For Each dir As String In dirs
             If Not ファイル属性調査(dir) Then Continue For
-            Dim temp As String = work相対管理.Get相対path(dir)
-            Dim checkflg As Boolean = 選抜辞書.Contains(temp)
-            CheckedListBox1.Items.Add(temp, checkflg)
+            Dim 相対path As String = work相対管理.Get相対path(dir)
+            Dim checkflg As Boolean = 選抜辞書.Contains(相対path)
+            CheckedListBox1.Items.Add(相対path, checkflg)
         Next
         files = Directory.GetFiles(元フォルダ)
         For Each file As String In files
             If Not ファイル属性調査(file) Then Continue For
-            Dim temp As String = work相対管理.Get相対path(file)
-            Dim checkflg As Boolean = 選抜辞書.Contains(temp)
+            Dim 相対path As String = work相対管理.Get相対path(file)
+            Dim checkflg As Boolean = 選抜辞書.Contains(相対path)
             ' The leading space sets files apart from folders in the list. チェック状態から選抜指定文字列 trims
             ' it off again.
-            CheckedListBox1.Items.Add(" " & temp, checkflg)
+            CheckedListBox1.Items.Add(" " & 相対path, checkflg)
         Next
         ' Entries with "\" name deeper items that the top-level listing never adds, so they are
         ' kept as checked rows and survive the next save.

@@ -18,13 +18,13 @@ Public Class Form複写先入力支援
     Private Sub サブフォルダ設定()
         With Me.ComboBoxサブフォルダ
             .Items.Clear()
-            Dim FolderPath() As String = 元フォルダ.Split("\"c, IO.Path.DirectorySeparatorChar)
+            Dim パート() As String = 元フォルダ.Split("\"c, IO.Path.DirectorySeparatorChar)
 
             Dim サブフォルダ As String = ""
             ' Index 0 (the drive part) is skipped, so each item is a tail of the source path. For
             ' example, "C:\a\b" gives "b" and then "a\b".
-            For i = FolderPath.Length - 1 To 1 Step -1
-                Dim ディレクトリ名 As String = FolderPath(i)
+            For i = パート.Length - 1 To 1 Step -1
+                Dim ディレクトリ名 As String = パート(i)
                 If サブフォルダ = "" Then
                     サブフォルダ = ディレクトリ名
                 Else
@@ -62,14 +62,14 @@ Public Class Form複写先入力支援
         Path更新()
     End Sub
     Private Sub Path更新()
-        Dim msgStr As String
+        Dim 転送先path As String
         Try
             ' If the subfolder text is rooted, Path.Combine returns it unchanged. Invalid
             ' characters throw here and are reported.
-            msgStr = System.IO.Path.Combine(ComboBox_バックアップ基本フォルダ.Text, ComboBoxサブフォルダ.Text)
-            msgStr = ボリューム名形式pathを通常pathに(msgStr)
-            TextBox転送先フォルダパス.Text = msgStr
-            If System.IO.Directory.Exists(msgStr) Then
+            転送先path = System.IO.Path.Combine(ComboBox_バックアップ基本フォルダ.Text, ComboBoxサブフォルダ.Text)
+            転送先path = ボリューム名形式pathを通常pathに(転送先path)
+            TextBox転送先フォルダパス.Text = 転送先path
+            If System.IO.Directory.Exists(転送先path) Then
                 TextBox転送先フォルダパス.ForeColor = Color.Black
                 ButtonOK.Text = "OK"
             Else

@@ -16,9 +16,9 @@ Public Class Form設定リスト
         If 設定起動.設定起動指令 Then
             連続実行設定名の設定()
             If 連続実行設定名.Count >= 1 Then
-                Dim i As String = 連続実行設定名.Item(0)
-                ListBox1.SelectedItem = i
-                Form1.設定変更(i)
+                Dim 設定名 As String = 連続実行設定名.Item(0)
+                ListBox1.SelectedItem = 設定名
+                Form1.設定変更(設定名)
                 Application.DoEvents()
                 Threading.Thread.Sleep(100)
                 If G_即実行指令 Then
@@ -159,9 +159,9 @@ Public Class Form設定リスト
             Threading.Thread.Sleep(500)
         Loop
         With ListBox1
-            For Each i In 連続実行設定名
-                .SelectedItem = i
-                Form1.設定変更(i)
+            For Each 設定名 In 連続実行設定名
+                .SelectedItem = 設定名
+                Form1.設定変更(設定名)
                 Application.DoEvents()
                 ' Lets the loaded setting show before the copy starts.
                 Threading.Thread.Sleep(300)

@@ -1,6 +1,6 @@
 Public Class Form設定置換
 
-    Dim dst As New DataSet1()
+    Dim ds As New DataSet1()
 
     Private Sub Form設定置換_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Defaults to the destination folder; this fires SelectedIndexChanged, so the grid is
@@ -13,7 +13,7 @@ Public Class Form設定置換
     End Sub
 
     Private Sub 全読み込み()
-        With Me.dst.設定置換
+        With Me.ds.設定置換
             .Rows.Clear()
             For Each name As String In Module1.設定2.GetNames
                 Module1.設定2.G取得(name)
@@ -30,7 +30,7 @@ Public Class Form設定置換
                 .Rows.Add(r1)
             Next
         End With
-        Me.設定置換BindingSource1.DataSource = dst
+        Me.設定置換BindingSource1.DataSource = ds
         Me.DataGridView1.CurrentCell = Nothing
     End Sub
 
@@ -72,7 +72,7 @@ Public Class Form設定置換
     End Sub
 
     Private Sub Button置換実行_Click(sender As Object, e As EventArgs) Handles Button置換実行.Click
-        With Me.dst.設定置換
+        With Me.ds.設定置換
             For Each row In .Rows
                 Dim name As String = row(0).ToString
                 Dim kigou As String = row(2).ToString()

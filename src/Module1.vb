@@ -106,29 +106,29 @@ Module Module1
         ''' files and folders directly inside foldePath, not in subfolders. Other entries are kept
         ''' literally.
         ''' </summary>
-        Public Sub read(foldePath As String)
+        Public Sub read(folderPath As String)
             Sfiles.Clear()
-            Dim omos() As String = Split(G_対象指定文字列, "|")
-            For Each zenFile As String In omos
-                zenFile = Trim(zenFile)
-                If zenFile.Contains("*") Then
-                    Dim files() As String = System.IO.Directory.GetFiles(foldePath, zenFile)
+            Dim names() As String = Split(G_対象指定文字列, "|")
+            For Each name As String In names
+                name = Trim(name)
+                If name.Contains("*") Then
+                    Dim files() As String = System.IO.Directory.GetFiles(folderPath, name)
                     For Each sf As String In files
                         ' All names are stored lower-cased, so exists matches regardless of case.
                         Me.Sfiles.Add(System.IO.Path.GetFileName(sf).ToLower)
                     Next
                     'forder
-                    files = System.IO.Directory.GetDirectories(foldePath, zenFile)
+                    files = System.IO.Directory.GetDirectories(folderPath, name)
                     For Each sf As String In files
                         Me.Sfiles.Add(System.IO.Path.GetFileName(sf).ToLower)
                     Next
                 Else
-                    Me.Sfiles.Add(Trim(zenFile).ToLower)
+                    Me.Sfiles.Add(Trim(name).ToLower)
                 End If
             Next
         End Sub
-        Public Function exists(fineName As String) As Boolean
-            Return Me.Sfiles.Contains(fineName.ToLower)
+        Public Function exists(fileName As String) As Boolean
+            Return Me.Sfiles.Contains(fileName.ToLower)
         End Function
     End Class
 
@@ -200,13 +200,13 @@ Module Module1
             Dim text As String = TextRead(path)
             Dim s() As String = Split(text, vbCrLf)
             For i As Int32 = 0 To s.Length - 1
-                Dim zen As String = s(i)
-                If zen <> "" Then
+                Dim line As String = s(i)
+                If line <> "" Then
                     ' Split2 cuts at the first tab only, so the remaining fields stay together as
                     ' one value.
-                    Dim d As New Split2(zen, vbTab)
-                    Dim moto As String = d.前半()
-                    SetData(moto) = d.後半
+                    Dim d As New Split2(line, vbTab)
+                    Dim 設定名 As String = d.前半()
+                    SetData(設定名) = d.後半
                 End If
             Next
         End Sub
@@ -217,9 +217,9 @@ Module Module1
         End Sub
         Public Sub Write(path As String)
             Dim sb As New StringBuilder
-            For Each moto As String In Me.SetData.Keys
-                Dim naka As String = Me.SetData(moto)
-                sb.Append(moto & vbTab & naka & vbCrLf)
+            For Each 設定名 As String In Me.SetData.Keys
+                Dim 設定内容 As String = Me.SetData(設定名)
+                sb.Append(設定名 & vbTab & 設定内容 & vbCrLf)
             Next
             TextWrite(path, sb.ToString)
 
@@ -699,8 +699,8 @@ Module Module1
     Public Sub 説明書()
         Help("説明書")
     End Sub
-    Public Sub Help(htmlFile_WishoutExtention As String)
-        ProcessStart(System.IO.Path.Combine(My.Application.Info.DirectoryPath, htmlFile_WishoutExtention & ".html"))
+    Public Sub Help(htmlFile_WithoutExtension As String)
+        ProcessStart(System.IO.Path.Combine(My.Application.Info.DirectoryPath, htmlFile_WithoutExtension & ".html"))
     End Sub
     Public Sub ProcessStart(exePath As String)
         Try

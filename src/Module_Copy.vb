@@ -653,25 +653,25 @@ Module Module_Copy
     End Sub
 
     Public Sub MsgOut(msg As String)
-        ReportProgresss(BGN_MsgOut, msg)
+        ReportProgress(BGN_MsgOut, msg)
     End Sub
     Private Sub 処理内容表示(msg As String)
-        ReportProgresss(BGN_処理内容表示, msg)
+        ReportProgress(BGN_処理内容表示, msg)
     End Sub
     Private Sub プログレスバー設定(v As Integer)
-        ReportProgresss(BGN_プログレスバー設定, v)
+        ReportProgress(BGN_プログレスバー設定, v)
     End Sub
 
     Private PGvalue As Integer
     Private Sub プログレスバー初期化(fc As Color)
         PGvalue = 0
-        ReportProgresss(BGN_プログレスバー初期化, fc)
+        ReportProgress(BGN_プログレスバー初期化, fc)
     End Sub
     ''' <summary>
     ''' Every message and bar update goes through the BackgroundWorker. It must have
     ''' WorkerReportsProgress enabled, or ReportProgress throws.
     ''' </summary>
-    Private Sub ReportProgresss(i As Integer, us As Object)
+    Private Sub ReportProgress(i As Integer, us As Object)
         BgWorker.ReportProgress(i, us)
     End Sub
 
@@ -833,9 +833,9 @@ Module Module_Copy
             ' 10 files gives a divisor of 40, 単位 2500 and Folder単位 37500, which becomes each
             ' subfolder's range. Integer division drops the remainder, so the bar may stop short
             ' of its end.
-            Dim divside As Integer = folder数 * 15 + file数
-            If divside > 0 Then
-                単位 = Int(刻み枠 / divside)
+            Dim divisor As Integer = folder数 * 15 + file数
+            If divisor > 0 Then
+                単位 = Int(刻み枠 / divisor)
                 Folder単位 = 単位 * 15
             End If
         End Sub
